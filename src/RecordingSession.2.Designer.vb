@@ -1,0 +1,56 @@
+Partial Class RecordingSession
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents DoClipLink As System.Windows.Forms.Button
+    Friend WithEvents ToolStripMain As System.Windows.Forms.ToolStrip
+    Friend WithEvents ChooseNew As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ChooseOpen As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AllignLeft As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tbrCenter As System.Windows.Forms.ToolStripButton
+    Friend WithEvents AlignRight As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents FontDialog As System.Windows.Forms.FontDialog
+    Friend WithEvents ColorDialog As System.Windows.Forms.ColorDialog
+    Friend WithEvents TextSizeUp As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TextSizeMinus As System.Windows.Forms.ToolStripButton
+    Friend WithEvents EditToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UndoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SelectAllToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CopyToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PasteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolsLinkClip As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenFileDialog As System.Windows.Forms.OpenFileDialog
+    Private WithEvents ChooseColor As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ChooseBold As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ChooseItalic As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ChooseUnderline As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ChooseSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ChooseFont As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SaveFileDialog As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ExportRTF As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExportHTML As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AboutLabbookToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripDropDownButton3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConnectCheetah As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ViewCheetahData As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripDropDownButton2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StartTurningSessionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents IncludeTetPos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ZoomIn As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ZoomOut As System.Windows.Forms.ToolStripButton
+    Friend WithEvents CalculatorToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InsertPageBefore As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InsertTable As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SimpleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FullToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FontSizeLbl As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents Bullets As ToolStripButton
+End Class

@@ -1,0 +1,56 @@
+Partial Class RecordingSession
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents RedoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents NoteContextMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Caldr As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents Calendar As System.Windows.Forms.MonthCalendar
+    Friend WithEvents TiTleBox As System.Windows.Forms.RichTextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents ChooseNormalFont As System.Windows.Forms.ToolStripButton
+    Friend WithEvents mnuRecent As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents FindReplaceMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PasteUnformattedTextToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SpacingToolMenu As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents SingleSpaceToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents onepointfiveSpaceToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DoubleSpaceToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator12 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PageSetupToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PrintPreviewToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PrintToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PrintDialog As System.Windows.Forms.PrintDialog
+    Friend WithEvents PrintDocument As System.Drawing.Printing.PrintDocument
+    Friend WithEvents PrintPreviewDialog As System.Windows.Forms.PrintPreviewDialog
+    Friend WithEvents PageSetupDialog As System.Windows.Forms.PageSetupDialog
+    Friend WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents _User_11 As System.Windows.Forms.Button
+    Public WithEvents _User_10 As System.Windows.Forms.Button
+    Friend WithEvents MainAutoSave As System.Windows.Forms.Label
+    Friend WithEvents SequencerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TakeWebcamPicturesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PackTheLabBookToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImportAndMergeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MistakeStyle As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents ToolStripSeparator14 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSpellCheck As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents DynSpellCheck As System.Windows.Forms.CheckBox
+    Friend WithEvents ToolStripSeparator15 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents EditTheSpellCheckDictionaryToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpaqBtn As System.Windows.Forms.Button
+    Friend WithEvents PageTemplateToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NoTemplateToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator16 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator17 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AudioPlaybackrecordingToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ManualTutorialToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents LCounters As System.Windows.Forms.Button
+    Friend WithEvents ExportToRawTextToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator18 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ConnectToTrackerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,50 @@
+Partial Class RecordingSession
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents DisconnectFromTrackerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TrackerAloneToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LickAndRunToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GetCheetahDataFolderToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProgressBar As System.Windows.Forms.ProgressBar
+    Friend WithEvents PreferencesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ButtonConfigToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SoundConfigToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MainConfigToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AnnouncementToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TemplateToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator19 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents DatabaseFormToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LastFormMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents SessionNote As System.Windows.Forms.RichTextBox
+    Friend WithEvents IncludeFileNameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConnectToMatlabToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator20 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TestMatlabToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator21 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator22 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ConnectToEmpathyBoxToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConnectToVideoRecordToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DisconnectFromVideoRecordToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator23 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CreateNewTurningFileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator24 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ConnectToDeuteronToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GetStatusToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExternalConnect As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents LabBookPropertiesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator25 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents NoteBookConfigToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TandSToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TrackerInteractionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator26 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ConnectToSoundPlayerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SoundPlayerInteractionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LinkAFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator27 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents Version As System.Windows.Forms.Label
+    Friend WithEvents RecSessionToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents CheetahInteractionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConnectToButtonBoxToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator28 As System.Windows.Forms.ToolStripSeparator
+End Class

@@ -228,7 +228,7 @@ BldErr:
         Else
             ' Timer gives seconds since midnight, so each automatic backup gets its own name, e.g.
             ' "Temp_45296.5_book.lbk", and earlier ones are not overwritten.
-            StrTmpName = Timer
+            StrTmpName = Microsoft.VisualBasic.Timer
             StrLabBookPath = NoteBook_FileName
             MslctionB = InStrRev(StrLabBookPath, "\")
             StrLabBookName = Strings.Left(StrLabBookPath, MslctionB)

@@ -93,7 +93,7 @@ Public Class SingleFrameWebCam
             End If
 
         Else
-            Tl = Timer
+            Tl = Microsoft.VisualBasic.Timer
             K = InStr(NoteBook_FileName, ".txt")
             ' Builds the name from the notebook name up to ".txt" plus the seconds since midnight.
             ' For example, notes.txt at 45296.5 gives notes_CamImage_45296.5.jpg.

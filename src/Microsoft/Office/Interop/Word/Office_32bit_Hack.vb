@@ -34,7 +34,7 @@ Namespace Global.Microsoft.Office.Interop.Word
 		Inherits System.Collections.IEnumerable
 		
 		<System.Runtime.InteropServices.DispId(0)> _
-		Default ReadOnly Property Item(<System.Runtime.InteropServices.[In]> <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Struct)> ByRef Index As Object) As <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Interface)> Microsoft.Office.Interop.Word.Window
+		Default ReadOnly Property Item(<System.Runtime.InteropServices.[In]> <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Struct)> ByVal Index As Object) As <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Interface)> Microsoft.Office.Interop.Word.Window
 		
 	End Interface
 	

@@ -1,0 +1,101 @@
+Imports System.Threading
+
+''' <summary>
+''' Runs the program's windows on one UI thread, as the program does, with a fresh profile folder
+''' of the tests' own. Message boxes that open are answered with their default button and their
+''' texts kept in Messages, so a test can read what the program told the user.
+''' </summary>
+Module Ui
+    Public ReadOnly Messages As New List(Of String)
+    Public ReadOnly Profile As String = IO.Path.Combine(IO.Path.GetTempPath(), "LabBookTests_" & Guid.NewGuid().ToString("N"))
+    Private context As SynchronizationContext
+    Private started As Boolean
+
+    ''' <summary>Runs f on the UI thread and returns its result.</summary>
+    Public Function Run(Of T)(ByVal f As Func(Of T)) As T
+        Start()
+        Dim result As T
+        Dim failure As Exception = Nothing
+        context.Send(Sub()
+                         Try
+                             result = f()
+                         Catch ex As Exception
+                             failure = ex
+                         End Try
+                     End Sub, Nothing)
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+        Return result
+    End Function
+
+    Public Sub Run(ByVal a As Action)
+        Run(Function()
+                a()
+                Return True
+            End Function)
+    End Sub
+
+    ''' <summary>Lets the UI thread handle its events (timers, paints) for the given time.</summary>
+    Public Sub Pump(ByVal ms As Integer)
+        Run(Sub()
+                Dim until As Date = Now.AddMilliseconds(ms)
+                Do While Now < until
+                    Application.DoEvents()
+                    Thread.Sleep(10)
+                Loop
+            End Sub)
+    End Sub
+
+    ''' <summary>The main window, started once the way the program starts it.</summary>
+    Public Function Main() As LabBook.RecordingSession
+        Return Run(Function()
+                       Dim form As LabBook.RecordingSession = LabBook.My.MyProject.Forms.RecordingSession
+                       If Not form.Visible Then form.Show()
+                       Return form
+                   End Function)
+    End Function
+
+    Private Sub Start()
+        SyncLock Messages
+            If started Then Exit Sub
+            started = True
+        End SyncLock
+        LabBook.DataMngmnt.UserPath = Profile
+        LabBook.DataMngmnt.DefaultSearchPath = Profile
+        Dim ready As New ManualResetEvent(False)
+        Dim ui As New Thread(Sub()
+                                 context = New WindowsFormsSynchronizationContext()
+                                 SynchronizationContext.SetSynchronizationContext(context)
+                                 Dim closer As New System.Windows.Forms.Timer With {.Interval = 50}
+                                 AddHandler closer.Tick, AddressOf CloseMessageBoxes
+                                 closer.Start()
+                                 ready.Set()
+                                 Application.Run()
+                             End Sub)
+        ui.SetApartmentState(ApartmentState.STA)
+        ui.IsBackground = True
+        ui.Start()
+        ready.WaitOne()
+    End Sub
+
+    Private Sub CloseMessageBoxes(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+            If f.GetType().Name = "MessageBoxForm" Then
+                Dim text As String = String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)) & " " &
+                    CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f))
+                SyncLock Messages
+                    Messages.Add(f.Text & ": " & text)
+                End SyncLock
+                If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.Close()
+            End If
+        Next
+    End Sub
+
+    ''' <summary>The messages shown since the last call.</summary>
+    Public Function TakeMessages() As String
+        SyncLock Messages
+            Dim all As String = String.Join(vbLf, Messages)
+            Messages.Clear()
+            Return all
+        End SyncLock
+    End Function
+End Module

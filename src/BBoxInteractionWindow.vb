@@ -66,7 +66,9 @@ Public Class BBoxInteractionWindow
     End Sub
 
     Private Sub BBoxButton_Click(sender As Object, e As EventArgs)
-
+        ' A click stands for a press of that button on the box: its event text goes into the notes.
+        Dim I As Integer = Array.IndexOf(BBoxBtn, sender)
+        RecordingSession.AppendBBoxMessage(" ->BtnBox: ", BBoxBtnEvents(I).Text)
     End Sub
 
     Private Sub LoadIniFileToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LoadIniFileToolStripMenuItem.Click

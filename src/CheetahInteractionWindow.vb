@@ -20,8 +20,8 @@ Public Class CheetahInteractionWindow
             CIIniFileName.Text = "Ini File: ..." + DataMngmnt.StripFileName(CIIniFile, 3)
             CIToolTip.SetToolTip(CIIniFileName, CIIniFile)
             ' Minutes to milliseconds, e.g. 20 min gives 20 * 60 * 1000 = 1,200,000 ms.
-            CheetahCheckTimer.Interval = DataMngmnt.AutoTestTrackConnectionTime * 60 * 1000
-            CITimeInterval.Value = DataMngmnt.AutoTestTrackConnectionTime
+            CheetahCheckTimer.Interval = DataMngmnt.AutoTestCheetahConnectionTime * 60 * 1000
+            CITimeInterval.Value = DataMngmnt.AutoTestCheetahConnectionTime
             DataMngmnt.DoCheetahWarning = True 'Assume we will.
             CISave.Checked = True
             CISync.Checked = False 'Unless Cheetah tends to time our not having a rhythm

@@ -543,12 +543,7 @@ ConnectButtonBoxErr:
             ' Otherwise it stays on the device. Both conditions are always evaluated, because And
             ' does not short-circuit.
             If ZorroMsg <> "" And NoteBook_FileName <> "" Then
-                Dim TimeMark As String
-                TimeMark = GetTime(False)
-                Dim myStr As String = Environment.NewLine + TimeMark + " ->BtnBoxIni: " + ZorroMsg
-                SessionNote.AppendText(myStr)
-                SessionNote.SelectionStart = SessionNote.Text.Length
-                SessionNote.ScrollToCaret()
+                AppendBBoxMessage(" ->BtnBoxIni: ", ZorroMsg)
                 ' The message is cleared on the device only after it has been appended, so it is
                 ' added to the notes at most once.
                 BBoxvi.SetControlValue("LastLabBookMessage", "")
@@ -565,6 +560,32 @@ ConnectButtonBoxErr:
 
 ConnectButtonBoxErr:
         MsgBox("ButtonBox Connection Error: " + CStr(Err.Number) + vbCrLf + "Description: " + Err.Description + vbCrLf + "ButtonBox Path: " + CENLBBoxPath, ErrorMsgBoxStyle)
+    End Sub
+
+    ''' <summary>
+    ''' Puts a message of the button box into the session notes, after the time.
+    ''' </summary>
+    Public Sub AppendBBoxMessage(ByVal Prefix As String, ByVal ZorroMsg As String)
+        Dim TimeMark As String
+        TimeMark = GetTime(False)
+        Dim myStr As String = Environment.NewLine + TimeMark + Prefix + ZorroMsg
+        SessionNote.AppendText(myStr)
+        SessionNote.SelectionStart = SessionNote.Text.Length
+        SessionNote.ScrollToCaret()
+    End Sub
+
+    ''' <summary>
+    ''' Polls the connected button box as ConnectToButtonBox does: a message it has posted goes into
+    ''' the notes, then is cleared on the device.
+    ''' </summary>
+    Private Sub ExtDevicePollTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExtDevicePollTimer.Tick
+        If BBoxOn Then
+            Dim ZorroMsg As String = BBoxvi.GetControlValue("LastLabBookMessage")
+            If ZorroMsg <> "" And NoteBook_FileName <> "" Then
+                AppendBBoxMessage(" ->BtnBox: ", ZorroMsg)
+                BBoxvi.SetControlValue("LastLabBookMessage", "")
+            End If
+        End If
     End Sub
 
     Private Sub ButtonBoxInteractionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonBoxInteractionToolStripMenuItem.Click

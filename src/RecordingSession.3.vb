@@ -118,8 +118,8 @@ Partial Friend Class RecordingSession
 		' ----- Default records -----
 		AnyLBChanges = False
 
-		' ----- So far, 5 header fields in the notebook: 0-User, 1-Title, 2-time stamp, 3-Key Words, 4-dynamic heading
-		NHeaderFields = 5
+		' ----- The notebook header has 6 fields: template, buttons, sounds, announce, notebook config, backup location
+		NHeaderFields = 6
 
 		' --------------------------------------------------------------------------
 		' ----- LOADING DEFAULT NOTEBOOK CONFIG FILE

@@ -5,7 +5,7 @@ Public Class StartTests
     <Fact>
     Public Sub FirstStartCreatesTheProfileAndTheMainWindow()
         Dim form As RecordingSession = Ui.Main()
-        Dim messages As String = Ui.TakeMessages()
+        Dim messages As String = Ui.StartMessages
         Assert.True(messages.Contains("new user profile was created"), messages)
         Assert.True(IO.File.Exists(IO.Path.Combine(Ui.Profile, "LBConfig.txt")))
         Assert.Equal(IO.Path.Combine(Ui.Profile, "LBConfig.txt").Replace("/", "\"), DataMngmnt.LBConfig_FileName.Replace("/", "\"))

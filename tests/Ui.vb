@@ -8,6 +8,8 @@ Imports System.Threading
 Module Ui
     Public ReadOnly Messages As New List(Of String)
     Public ReadOnly Profile As String = IO.Path.Combine(IO.Path.GetTempPath(), "LabBookTests_" & Guid.NewGuid().ToString("N"))
+    ''' <summary>The messages of the main window's first start.</summary>
+    Public StartMessages As String
     Private context As SynchronizationContext
     Private started As Boolean
 
@@ -49,7 +51,10 @@ Module Ui
     Public Function Main() As LabBook.RecordingSession
         Return Run(Function()
                        Dim form As LabBook.RecordingSession = LabBook.My.MyProject.Forms.RecordingSession
-                       If Not form.Visible Then form.Show()
+                       If Not form.Visible Then
+                           form.Show()
+                           StartMessages = TakeMessages()
+                       End If
                        Return form
                    End Function)
     End Function

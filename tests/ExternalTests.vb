@@ -1,0 +1,82 @@
+Imports LabBook
+
+<Collection("UI")>
+Public Class ExternalTests
+    <Fact>
+    Public Sub AcquisitionServerConnectConfirmEventsAndDisconnect()
+        Dim main As RecordingSession = Ui.Main()
+        Dim connect As ConnectToCheetah = Ui.Run(Function() Global.LabBook.My.MyProject.Forms.ConnectToCheetah)
+        Ui.Run(Sub()
+                   connect.Show()
+                   connect.ServerName.Text = "localhost"
+                   connect.ConnectBtn.PerformClick()
+               End Sub)
+        Assert.True(DataMngmnt.CheetahOn)
+        Assert.True(connect.mNetComClient.AreWeConnected())
+        Ui.TakeMessages()
+        Ui.Run(Sub()
+                   main.ConnectCheetah.PerformClick()
+                   Assert.Same(connect, Global.LabBook.My.MyProject.Forms.ConnectToCheetah)
+                   connect.IPconfirmBtn.PerformClick()
+               End Sub)
+        Assert.Matches("Server Name and IP: .*\(127\.0\.0\.1\) Curr tstamp: \d+", Ui.TakeMessages())
+        Ui.Run(Sub() main.User(2).PerformClick())
+        Assert.Contains("Reward given", connect.mNetComClient.PostedEvents)
+        Dim reply As String = ""
+        connect.mNetComClient.SendCommand("-NoSuchCommand", reply)
+        Assert.StartsWith("-1", reply)
+        Ui.Run(Sub() connect.DisconnectBtn_Click(Nothing, EventArgs.Empty))
+        Assert.False(DataMngmnt.CheetahOn)
+        Assert.False(connect.mNetComClient.ConnectToServer("192.0.2.1"))
+    End Sub
+
+    <Fact>
+    Public Sub MatlabConnectRunAndCopyToThePage()
+        Dim main As RecordingSession = Ui.Main()
+        Dim connect As ConnectToMatlab = Ui.Run(Function() Global.LabBook.My.MyProject.Forms.ConnectToMatlab)
+        Ui.Run(Sub()
+                   connect.Show()
+                   connect.ServerName.Text = ""
+                   connect.ConnectBtn.PerformClick()
+               End Sub)
+        Assert.True(DataMngmnt.MatlabOn, Ui.TakeMessages())
+        Dim matlab As MatlabInteraction = Ui.Run(Function() Global.LabBook.My.MyProject.Forms.MatlabInteraction)
+        Ui.Run(Sub()
+                   main.SessionNote.Text = ""
+                   matlab.CopyCmd.Checked = True
+                   matlab.CopyResp.Checked = True
+                   matlab.InpCmd.Text = "x = 2 + 3*4"
+                   matlab.SendToMatlab.PerformClick()
+                   matlab.InpCmd.Text = "x / 7"
+                   matlab.SendToMatlab.PerformClick()
+               End Sub)
+        Dim page As String = Ui.Run(Function() main.SessionNote.Text)
+        Assert.Contains(">> x = 2 + 3*4", page)
+        Assert.Matches("x =\s+14", page)
+        Assert.Matches("ans =\s+2", page)
+        Assert.Contains("Undefined function or variable 'y'", CStr(DataMngmnt.Matlab.Execute("y + 1")))
+    End Sub
+
+    <Fact>
+    Public Sub ButtonBoxMessagesAndOnScreenButtonsReachThePage()
+        Dim main As RecordingSession = Ui.Main()
+        Ui.Run(Sub()
+                   DataMngmnt.NoteBook_FileName = IO.Path.Combine(Ui.Profile, "box.txt")
+                   main.SessionNote.Text = ""
+                   main.ConnectToButtonBoxToolStripMenuItem.PerformClick()
+               End Sub)
+        Assert.True(DataMngmnt.BBoxOn, Ui.TakeMessages())
+        Dim box As BBoxInteractionWindow = Ui.Run(Function() Global.LabBook.My.MyProject.Forms.BBoxInteractionWindow)
+        Assert.Equal("Left", Ui.Run(Function() DataMngmnt.BBoxBtn(0).Text))
+        DataMngmnt.BBoxvi.SetControlValue("LastLabBookMessage", "Lever 2 pressed")
+        Ui.Pump(1500)
+        Assert.Contains("->BtnBox: Lever 2 pressed", Ui.Run(Function() main.SessionNote.Text))
+        Assert.Equal("", DataMngmnt.BBoxvi.GetControlValue("LastLabBookMessage"))
+        Ui.Run(Sub() DataMngmnt.BBoxBtn(2).PerformClick())
+        Assert.Contains("->BtnBox: Nose poke", Ui.Run(Function() main.SessionNote.Text))
+        Ui.Run(Sub()
+                   main.ConnectToButtonBoxToolStripMenuItem.PerformClick()
+                   DataMngmnt.NoteBook_FileName = ""
+               End Sub)
+    End Sub
+End Class

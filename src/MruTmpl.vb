@@ -380,10 +380,11 @@ Public Class AnnList
         For i As Integer = 1 To t_FileNames.Count
             SaveSetting(t_ApplicationName,
                 "AnnList", "FileName" & i, DataMngmnt.GetFileLocation(t_FileNames.Item(i).ToString, False))
-            ' CStr writes the date in the current culture's format. Loaded dates stay as that text
-            ' until GetDate converts them on return.
+            ' The round-trip format keeps the fractions of a second, so a loaded date still equals
+            ' the file's last-write time. Loaded dates stay as that text until GetDate converts
+            ' them on return.
             SaveSetting(t_ApplicationName,
-                "AnnList", "FileDate" & i, CStr(t_FileDates.Item(i)))
+                "AnnList", "FileDate" & i, Format(CDate(t_FileDates.Item(i)), "o"))
         Next i
     End Sub
 

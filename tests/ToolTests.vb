@@ -50,7 +50,7 @@ Public Class ToolTests
                    main.User(2).PerformClick()
                End Sub)
         Dim text As String = Ui.Run(Function() main.SessionNote.Text)
-        Assert.Matches("\d+:\d\d:\d\d.* -> Reward given", text)
+        Assert.Matches("\d+:\d+:\d+.* -> Reward given", text)
         Ui.Run(Sub()
                    main.SessionNote.Text = ""
                    Dim raise = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)

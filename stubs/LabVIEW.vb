@@ -52,7 +52,7 @@ Namespace Global.LabVIEW
         End Sub
 
         ' The panel's ExecState control (0 bad, 1 idle, 2 run top level, 3 running) says whether the
-        ' VI runs; a tester stops it by setting 0 or 1.
+        ' VI runs; a tester stops it by setting 0.
         Public ReadOnly Property ExecState As Integer
             Get
                 Return CInt(GetControlValue("ExecState"))

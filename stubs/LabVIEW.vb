@@ -21,8 +21,15 @@ Namespace Global.LabVIEW
         End Function
     End Class
 
+    ''' <summary>The front panel members that every instrument's VirtualInstrument shares.</summary>
+    Public Interface FrontPanel
+        Function GetControlValue(ByVal controlName As String) As Object
+        Sub SetControlValue(ByVal controlName As String, ByVal value As Object)
+        Sub CenterFrontPanel()
+    End Interface
+
     Public Class Instrument
-        Implements Tracker.VirtualInstrument, LickAndRun.VirtualInstrument, TrackerSound.VirtualInstrument,
+        Implements FrontPanel, Tracker.VirtualInstrument, LickAndRun.VirtualInstrument, TrackerSound.VirtualInstrument,
             ImageServer2.VirtualInstrument, EmpathyBox.VirtualInstrument, VideoRecord.VirtualInstrument,
             DualVideoRecord.VirtualInstrument, TripleVideoRecord.VirtualInstrument, SoundPlayer.VirtualInstrument,
             BBox.VirtualInstrument
@@ -59,7 +66,8 @@ Namespace Global.LabVIEW
             End Get
         End Property
 
-        Public Function GetControlValue(ByVal controlName As String) As Object
+        Public Function GetControlValue(ByVal controlName As String) As Object Implements FrontPanel.GetControlValue,
+            VideoRecord.VirtualInstrument.GetControlValue, TripleVideoRecord.VirtualInstrument.GetControlValue
             Select Case controlName
                 Case "Time Stamp", "Tstamp"
                     Return CLng((Now - Started).TotalMilliseconds * 1000)
@@ -74,32 +82,14 @@ Namespace Global.LabVIEW
             Return ""
         End Function
 
-        Public Sub SetControlValue(ByVal controlName As String, ByVal value As Object)
+        Public Sub SetControlValue(ByVal controlName As String, ByVal value As Object) Implements FrontPanel.SetControlValue,
+            VideoRecord.VirtualInstrument.SetControlValue, TripleVideoRecord.VirtualInstrument.SetControlValue
             SyncLock Panel
                 Panel(controlName) = value
             End SyncLock
         End Sub
 
-        Public Sub CenterFrontPanel()
-        End Sub
-
-        Private Function GetValue(ByVal controlName As String) As Object Implements Tracker.VirtualInstrument.GetControlValue, LickAndRun.VirtualInstrument.GetControlValue,
-            TrackerSound.VirtualInstrument.GetControlValue, ImageServer2.VirtualInstrument.GetControlValue, EmpathyBox.VirtualInstrument.GetControlValue,
-            VideoRecord.VirtualInstrument.GetControlValue, DualVideoRecord.VirtualInstrument.GetControlValue, TripleVideoRecord.VirtualInstrument.GetControlValue,
-            SoundPlayer.VirtualInstrument.GetControlValue, BBox.VirtualInstrument.GetControlValue
-            Return GetControlValue(controlName)
-        End Function
-
-        Private Sub SetValue(ByVal controlName As String, ByVal value As Object) Implements Tracker.VirtualInstrument.SetControlValue, LickAndRun.VirtualInstrument.SetControlValue,
-            TrackerSound.VirtualInstrument.SetControlValue, ImageServer2.VirtualInstrument.SetControlValue, EmpathyBox.VirtualInstrument.SetControlValue,
-            VideoRecord.VirtualInstrument.SetControlValue, DualVideoRecord.VirtualInstrument.SetControlValue, TripleVideoRecord.VirtualInstrument.SetControlValue,
-            SoundPlayer.VirtualInstrument.SetControlValue, BBox.VirtualInstrument.SetControlValue
-            SetControlValue(controlName, value)
-        End Sub
-
-        Private Sub Center() Implements Tracker.VirtualInstrument.CenterFrontPanel, LickAndRun.VirtualInstrument.CenterFrontPanel,
-            TrackerSound.VirtualInstrument.CenterFrontPanel, ImageServer2.VirtualInstrument.CenterFrontPanel, EmpathyBox.VirtualInstrument.CenterFrontPanel,
-            DualVideoRecord.VirtualInstrument.CenterFrontPanel, SoundPlayer.VirtualInstrument.CenterFrontPanel, BBox.VirtualInstrument.CenterFrontPanel
+        Public Sub CenterFrontPanel() Implements FrontPanel.CenterFrontPanel
         End Sub
 
         Private ReadOnly Property StateTracker As Tracker.ExecStateEnum Implements Tracker.VirtualInstrument.ExecState
@@ -162,10 +152,8 @@ Namespace Global.Tracker
         Inherits Global.LabVIEW.Application
     End Class
     Public Interface VirtualInstrument
+        Inherits Global.LabVIEW.FrontPanel
         ReadOnly Property ExecState As ExecStateEnum
-        Function GetControlValue(ByVal controlName As String) As Object
-        Sub SetControlValue(ByVal controlName As String, ByVal value As Object)
-        Sub CenterFrontPanel()
     End Interface
 End Namespace
 
@@ -181,10 +169,8 @@ Namespace Global.LickAndRun
         eRunning = 3
     End Enum
     Public Interface VirtualInstrument
+        Inherits Global.LabVIEW.FrontPanel
         ReadOnly Property ExecState As ExecStateEnum
-        Function GetControlValue(ByVal controlName As String) As Object
-        Sub SetControlValue(ByVal controlName As String, ByVal value As Object)
-        Sub CenterFrontPanel()
     End Interface
 End Namespace
 
@@ -194,10 +180,8 @@ Namespace Global.TrackerSound
         Inherits Global.LabVIEW.Application
     End Class
     Public Interface VirtualInstrument
+        Inherits Global.LabVIEW.FrontPanel
         ReadOnly Property ExecState As ExecStateEnum
-        Function GetControlValue(ByVal controlName As String) As Object
-        Sub SetControlValue(ByVal controlName As String, ByVal value As Object)
-        Sub CenterFrontPanel()
     End Interface
 End Namespace
 
@@ -220,10 +204,8 @@ Namespace Global.ImageServer2
         eRunning = 3
     End Enum
     Public Interface VirtualInstrument
+        Inherits Global.LabVIEW.FrontPanel
         ReadOnly Property ExecState As ExecStateEnum
-        Function GetControlValue(ByVal controlName As String) As Object
-        Sub SetControlValue(ByVal controlName As String, ByVal value As Object)
-        Sub CenterFrontPanel()
     End Interface
 End Namespace
 
@@ -239,10 +221,8 @@ Namespace Global.EmpathyBox
         eRunning = 3
     End Enum
     Public Interface VirtualInstrument
+        Inherits Global.LabVIEW.FrontPanel
         ReadOnly Property ExecState As ExecStateEnum
-        Function GetControlValue(ByVal controlName As String) As Object
-        Sub SetControlValue(ByVal controlName As String, ByVal value As Object)
-        Sub CenterFrontPanel()
     End Interface
 End Namespace
 
@@ -265,10 +245,8 @@ Namespace Global.DualVideoRecord
         eRunning = 3
     End Enum
     Public Interface VirtualInstrument
+        Inherits Global.LabVIEW.FrontPanel
         ReadOnly Property ExecState As ExecStateEnum
-        Function GetControlValue(ByVal controlName As String) As Object
-        Sub SetControlValue(ByVal controlName As String, ByVal value As Object)
-        Sub CenterFrontPanel()
     End Interface
 End Namespace
 
@@ -285,10 +263,8 @@ Namespace Global.SoundPlayer
         Inherits Global.LabVIEW.Application
     End Class
     Public Interface VirtualInstrument
+        Inherits Global.LabVIEW.FrontPanel
         ReadOnly Property ExecState As Integer
-        Function GetControlValue(ByVal controlName As String) As Object
-        Sub SetControlValue(ByVal controlName As String, ByVal value As Object)
-        Sub CenterFrontPanel()
     End Interface
 End Namespace
 
@@ -304,10 +280,8 @@ Namespace Global.BBox
         eRunning = 3
     End Enum
     Public Interface VirtualInstrument
+        Inherits Global.LabVIEW.FrontPanel
         ReadOnly Property ExecState As ExecStateEnum
-        Function GetControlValue(ByVal controlName As String) As Object
-        Sub SetControlValue(ByVal controlName As String, ByVal value As Object)
-        Sub CenterFrontPanel()
     End Interface
 End Namespace
 

@@ -49,8 +49,12 @@ Namespace Global.Microsoft.VisualBasic.Compatibility.VB6
             End Get
         End Property
 
-        Protected MustOverride Sub Hook(ByVal o As T)
-        Protected MustOverride Sub Unhook(ByVal o As T)
+        ' Arrays whose controls raise events re-raise them from here.
+        Protected Overridable Sub Hook(ByVal o As T)
+        End Sub
+
+        Protected Overridable Sub Unhook(ByVal o As T)
+        End Sub
     End Class
 
     Public Class ButtonArray
@@ -117,12 +121,6 @@ Namespace Global.Microsoft.VisualBasic.Compatibility.VB6
         Public Sub New(ByVal container As IContainer)
             MyBase.New(container)
         End Sub
-
-        Protected Overrides Sub Hook(ByVal o As TextBox)
-        End Sub
-
-        Protected Overrides Sub Unhook(ByVal o As TextBox)
-        End Sub
     End Class
 
     Public Class CheckBoxArray
@@ -133,12 +131,6 @@ Namespace Global.Microsoft.VisualBasic.Compatibility.VB6
 
         Public Sub New(ByVal container As IContainer)
             MyBase.New(container)
-        End Sub
-
-        Protected Overrides Sub Hook(ByVal o As CheckBox)
-        End Sub
-
-        Protected Overrides Sub Unhook(ByVal o As CheckBox)
         End Sub
     End Class
 

@@ -21,12 +21,6 @@ Namespace Global.Shell32
             Me.Source = source
         End Sub
 
-        Public ReadOnly Property Count As Integer
-            Get
-                Return Names().Count
-            End Get
-        End Property
-
         Private Function Names() As List(Of String)
             Dim list As New List(Of String)
             If Source.IsZip Then

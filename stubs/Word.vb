@@ -49,24 +49,10 @@ Namespace Global.Microsoft.Office.Interop.Word
             Return doc
         End Function
 
-        Public ReadOnly Property Count As Integer
-            Get
-                Return Items.Count
-            End Get
-        End Property
-
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return Items.GetEnumerator()
         End Function
     End Class
-
-    Public Enum WdSaveFormat
-        wdFormatDocument = 0
-        wdFormatText = 2
-        wdFormatRTF = 6
-        wdFormatHTML = 8
-        wdFormatFilteredHTML = 10
-    End Enum
 
     Public Class Document
         Private ReadOnly owner As Documents

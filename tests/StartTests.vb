@@ -18,3 +18,25 @@ Public Class StartTests
         Assert.DoesNotContain("ERROR", messages)
     End Sub
 End Class
+
+<Collection("UI")>
+Public Class SecondStartTests
+    <Fact>
+    Public Sub SecondStartOnTheSameProfileShowsNoMessage()
+        Ui.Main()
+        Ui.TakeMessages()
+        Ui.Run(Sub()
+                   Dim again As New RecordingSession()
+                   again.Show()
+                   Assert.Contains("LBConfig.txt", again.Text)
+                   again.Dispose()
+               End Sub)
+        ' The test host's own arguments are on the command line, which the program takes as a notebook to open.
+        Dim messages As String
+        SyncLock Ui.Messages
+            messages = String.Join(vbLf, Ui.Messages.Where(Function(m) Not m.Contains(Environment.GetCommandLineArgs()(1))))
+        End SyncLock
+        Ui.TakeMessages()
+        Assert.True(messages = "", messages)
+    End Sub
+End Class

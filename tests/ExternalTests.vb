@@ -33,14 +33,7 @@ Public Class ExternalTests
     <Fact>
     Public Sub MatlabConnectRunAndCopyToThePage()
         Dim main As RecordingSession = Ui.Main()
-        Dim connect As ConnectToMatlab = Ui.Run(Function() Global.LabBook.My.MyProject.Forms.ConnectToMatlab)
-        Ui.Run(Sub()
-                   connect.Show()
-                   connect.ServerName.Text = ""
-                   connect.ConnectBtn.PerformClick()
-               End Sub)
-        Assert.True(DataMngmnt.MatlabOn, Ui.TakeMessages())
-        Dim matlab As MatlabInteraction = Ui.Run(Function() Global.LabBook.My.MyProject.Forms.MatlabInteraction)
+        Dim matlab As MatlabInteraction = ConnectMatlab()
         Ui.Run(Sub()
                    main.SessionNote.Text = ""
                    matlab.CopyCmd.Checked = True
@@ -55,6 +48,45 @@ Public Class ExternalTests
         Assert.Matches("x =\s+14", page)
         Assert.Matches("ans =\s+2", page)
         Assert.Contains("Undefined function or variable 'y'", CStr(DataMngmnt.Matlab.Execute("y + 1")))
+    End Sub
+
+    Private Function ConnectMatlab() As MatlabInteraction
+        If Not DataMngmnt.MatlabOn Then
+            Ui.Run(Sub()
+                       Dim connect As ConnectToMatlab = Global.LabBook.My.MyProject.Forms.ConnectToMatlab
+                       connect.Show()
+                       connect.ServerName.Text = ""
+                       connect.ConnectBtn.PerformClick()
+                   End Sub)
+        End If
+        Assert.True(DataMngmnt.MatlabOn, Ui.TakeMessages())
+        Return Ui.Run(Function() Global.LabBook.My.MyProject.Forms.MatlabInteraction)
+    End Function
+
+    <Fact>
+    Public Sub MatlabScriptByEnterSaveAndClearHistory()
+        Ui.Main()
+        Dim matlab As MatlabInteraction = ConnectMatlab()
+        Dim script As String = IO.Path.Combine(Ui.Profile, "steps.m")
+        IO.File.WriteAllLines(script, {"% set up", "a = 6", "b = a * 7"})
+        Dim saved As String = IO.Path.Combine(Ui.Profile, "history.txt")
+        Ui.FileAnswers.Enqueue(script)
+        Ui.FileAnswers.Enqueue(saved)
+        Ui.Run(Sub()
+                   matlab.ClearHistoryToolStripMenuItem.PerformClick()
+                   matlab.ExecuteScriptToolStripMenuItem.PerformClick()
+                   matlab.InpCmd.Text = "b - 2"
+                   Dim raise = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                   raise.Invoke(matlab.InpCmd, {New KeyEventArgs(Keys.Enter)})
+                   matlab.SaveHistoryToolStripMenuItem.PerformClick()
+               End Sub)
+        Dim history As String = IO.File.ReadAllText(saved)
+        Assert.DoesNotContain("set up", history)
+        Assert.Matches(">> a = 6\s+a =\s+6\s+>> b = a \* 7\s+b =\s+42\s+>> b - 2\s+ans =\s+40", history)
+        Ui.Run(Sub()
+                   matlab.ClearHistoryToolStripMenuItem.PerformClick()
+                   Assert.Equal("", matlab.CmdHist.Text)
+               End Sub)
     End Sub
 
     <Fact>

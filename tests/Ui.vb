@@ -7,6 +7,8 @@ Imports System.Threading
 ''' </summary>
 Module Ui
     Public ReadOnly Messages As New List(Of String)
+    ''' <summary>The file names that the next file dialogs are answered with; with none left a file dialog is cancelled.</summary>
+    Public ReadOnly FileAnswers As New Queue(Of String)
     Public ReadOnly Profile As String = IO.Path.Combine(IO.Path.GetTempPath(), "LabBookTests_" & Guid.NewGuid().ToString("N"))
     ''' <summary>The messages of the main window's first start.</summary>
     Public StartMessages As String
@@ -91,6 +93,17 @@ Module Ui
                     Messages.Add(f.Text & ": " & text)
                 End SyncLock
                 If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.Close()
+            ElseIf f.GetType().Name = "DialogForm" AndAlso f.Visible Then
+                Dim dialog As Object = f.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
+                If TypeOf dialog Is FileDialog Then
+                    Dim field As Func(Of String, Object) = Function(name) GetType(FileDialog).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dialog)
+                    If FileAnswers.Count > 0 Then
+                        CType(field("fileNameComboBox"), ComboBox).Text = FileAnswers.Dequeue()
+                        CType(field("openSaveButton"), Button).PerformClick()
+                    Else
+                        CType(field("cancelButton"), Button).PerformClick()
+                    End If
+                End If
             End If
         Next
     End Sub

@@ -211,10 +211,11 @@ BldErr:
             WasF = MessageBox.Show("Do you want to overwrite the Backup NoteBook File?" & System.Environment.NewLine & "--> Respond NO if anything is/went wrong with this labbook.", "Are you sure?", MessageBoxButtons.YesNo)
             If WasF = [Windows].Forms.DialogResult.Yes Then
                 StrLabBookPath = NoteBook_FileName
-                ' MslctionB is the 1-based position of the last backslash, or 0 if there is none.
+                ' MslctionB is the 1-based position of the last path separator ("\" or the "/" of a
+                ' path chosen in a dialog under Mono), or 0 if there is none.
                 ' For "C:\Lab\book.lbk" it is 7, giving folder "C:\Lab\", name "book.lbk" and
                 ' backup "C:\Lab\Temp_book.lbk".
-                MslctionB = InStrRev(StrLabBookPath, "\")
+                MslctionB = InStrRev(Replace(StrLabBookPath, "/", "\"), "\")
                 StrLabBookName = Strings.Left(StrLabBookPath, MslctionB)
                 ' The backup is written by pointing NoteBook_FileName at the Temp_ name for one
                 ' AutoSave_NoteBook call. The real name must be restored straight after, or later
@@ -230,7 +231,7 @@ BldErr:
             ' "Temp_45296.5_book.lbk", and earlier ones are not overwritten.
             StrTmpName = Microsoft.VisualBasic.Timer
             StrLabBookPath = NoteBook_FileName
-            MslctionB = InStrRev(StrLabBookPath, "\")
+            MslctionB = InStrRev(Replace(StrLabBookPath, "/", "\"), "\")
             StrLabBookName = Strings.Left(StrLabBookPath, MslctionB)
             NoteBook_FileName = StrLabBookName & "Temp_" & StrTmpName & "_" & StrLabBookPath.Substring(MslctionB)
             Call AutoSave_NoteBook()

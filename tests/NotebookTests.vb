@@ -39,3 +39,154 @@ Public Class NotebookTests
         Ui.Run(Sub() IO.File.Delete(path & ".Lock"))
     End Sub
 End Class
+
+<Collection("UI")>
+Public Class NotebookMenuTests
+    <Fact>
+    Public Sub NewSaveSaveAsRecentFilesAndOpenThroughTheFileMenu()
+        Dim main As RecordingSession = Ui.Main()
+        Dim first As String = IO.Path.Combine(Ui.Profile, "menu-a")
+        Dim second As String = IO.Path.Combine(Ui.Profile, "menu-b.txt")
+        Ui.FileAnswers.Enqueue(first)
+        Ui.Run(Sub() main.FileNew.PerformClick())
+        Assert.Equal(first & ".txt", DataMngmnt.NoteBook_FileName)
+        Ui.Run(Sub()
+                   main.TiTleBox.Text = "Menu page"
+                   main.SessionNote.Text = "Written through the menus"
+                   main.LBFileSave.PerformClick()
+               End Sub)
+        Assert.Contains("Written through the menus", IO.File.ReadAllText(first & ".txt"))
+        Dim interval As Integer = Ui.Run(Function()
+                                             main.SessionNote.Text = "Kept by the autosave"
+                                             Dim was As Integer = main.SaveTimer.Interval
+                                             main.SaveTimer.Interval = 200
+                                             Return was
+                                         End Function)
+        Ui.Pump(700)
+        Ui.Run(Sub() main.SaveTimer.Interval = interval)
+        Assert.Contains("Kept by the autosave", IO.File.ReadAllText(first & ".txt"))
+        Ui.Run(Sub()
+                   main.SessionNote.Text = "Written through the menus"
+                   main.LBFileSave.PerformClick()
+               End Sub)
+        Ui.FileAnswers.Enqueue(second)
+        Ui.Run(Sub() main.FileSaveAs.PerformClick())
+        Assert.Contains("Written through the menus", IO.File.ReadAllText(second))
+        Dim recent As ToolStripItem() = Ui.Run(Function() main.mnuRecent.DropDownItems.Cast(Of ToolStripItem).ToArray())
+        Assert.StartsWith("&1 ...", recent(0).Text)
+        Assert.EndsWith("menu-b.txt", recent(0).Text)
+        Assert.EndsWith("menu-a.txt", recent(1).Text)
+        Ui.Run(Sub()
+                   main.SessionNote.Text = "Only in the second"
+                   main.LBFileSave.PerformClick()
+               End Sub)
+        Ui.FileAnswers.Enqueue(first & ".txt")
+        Ui.Run(Sub() main.LBFileOpen.PerformClick())
+        Assert.Equal(first & ".txt", DataMngmnt.NoteBook_FileName)
+        Assert.Equal("Written through the menus", Ui.Run(Function() main.SessionNote.Text.Trim()))
+        Ui.Run(Sub() main.mnuRecent.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text.EndsWith("menu-b.txt")).PerformClick())
+        Assert.Equal(second, DataMngmnt.NoteBook_FileName)
+        Assert.Equal("Only in the second", Ui.Run(Function() main.SessionNote.Text.Trim()))
+        Assert.Equal("Menu page", Ui.Run(Function() main.TiTleBox.Text.Trim()))
+        Ui.TakeMessages()
+        Ui.Run(Sub()
+                   main.SessionNote.Text = "Last words"
+                   main.CleanExit()
+               End Sub)
+        Dim messages As String = Ui.TakeMessages()
+        Assert.Contains("Last words", IO.File.ReadAllText(second))
+        Assert.True(IO.File.Exists(IO.Path.Combine(Ui.Profile, "Temp_menu-b.txt")), messages)
+    End Sub
+End Class
+
+<Collection("UI")>
+Public Class ExportTests
+    Private Function MakeNotebook(ByVal main As RecordingSession, ByVal name As String) As String
+        Dim path As String = IO.Path.Combine(Ui.Profile, name & ".txt")
+        Dim linked As String = IO.Path.Combine(Ui.Profile, name & "-data.csv")
+        IO.File.WriteAllText(linked, "1,2,3")
+        Ui.Run(Sub()
+                   DataMngmnt.NoteBook_FileName = path
+                   DataMngmnt.NBRecords = 0
+                   For page As Short = 1 To 2
+                       DataMngmnt.CurrRecordDisplayed = page
+                       main.ClearRecord()
+                       main.TiTleBox.Text = "Title " & page
+                       main.SessionNote.Text = "Plain line " & page & vbLf
+                       main.SessionNote.SelectionStart = main.SessionNote.TextLength
+                       main.SessionNote.SelectionFont = New Font(main.SessionNote.Font, FontStyle.Bold)
+                       main.SessionNote.SelectedText = "Bold words " & page
+                       main.CommitNote()
+                   Next
+                   DataMngmnt.SessionRecords(2).NLINKS = 1
+                   DataMngmnt.SessionRecords(2).Links(1) = linked
+                   DataMngmnt.SessionRecords(2).LinksCaptions(1) = "Raw data"
+                   main.AutoSave_NoteBook()
+               End Sub)
+        Ui.TakeMessages()
+        Return path
+    End Function
+
+    <Fact>
+    Public Sub ExportsToRtfHtmlAndRawText()
+        Dim main As RecordingSession = Ui.Main()
+        Dim path As String = MakeNotebook(main, "export")
+        Microsoft.Win32.Registry.ClassesRoot.CreateSubKey("word.application").Close()
+        Ui.Run(Sub()
+                   main.ExportRTF.PerformClick()
+                   main.SimpleToolStripMenuItem.PerformClick()
+                   main.FullToolStripMenuItem.PerformClick()
+                   main.ExportToRawTextToolStripMenuItem.PerformClick()
+               End Sub)
+        Dim messages As String = Ui.TakeMessages()
+        Assert.DoesNotContain("rror", messages)
+        Dim rtf As String = IO.File.ReadAllText(path.Replace(".txt", ".rtf"))
+        Assert.StartsWith("{\rtf1", rtf)
+        Assert.Matches("Title 2[\s\S]*\\b[\s\S]*Bold words 2", rtf)
+        Assert.Equal(rtf.Count(Function(c) c = "{"c), rtf.Count(Function(c) c = "}"c))
+        Dim simple As String = IO.File.ReadAllText(path.Replace(".txt", "-simple.html"))
+        Assert.Contains("<A HREF=#P2>", simple)
+        Assert.Contains("Bold words 1", simple)
+        Assert.Contains("<a href=""export-data.csv"">Raw data</a>", simple.Replace(Ui.Profile & "/", ""))
+        Dim full As String = IO.File.ReadAllText(path.Replace(".txt", "-full.html"))
+        Assert.Matches("<b>[^<]*Bold words 2", full)
+        Dim raw As String = IO.File.ReadAllText(path.Replace(".txt", "-RawTxt.txt"))
+        Assert.Matches("Title 1[\s\S]*Plain line 1[\s\S]*Title 2[\s\S]*Bold words 2", raw)
+    End Sub
+
+    <Fact>
+    Public Sub PackHoldsTheNotebookItsLinksAndConfigFiles()
+        Dim main As RecordingSession = Ui.Main()
+        Dim path As String = MakeNotebook(main, "pack")
+        Ui.Run(Sub() main.PackTheLabBookToolStripMenuItem.PerformClick())
+        Dim messages As String = Ui.TakeMessages()
+        Dim zip As String = IO.Directory.GetFiles(Ui.Profile, "pack_*.zip").Single()
+        Using archive = IO.Compression.ZipFile.OpenRead(zip)
+            Dim names As String() = archive.Entries.Select(Function(e) e.Name).ToArray()
+            Assert.Contains("pack.txt", names)
+            Assert.Contains("pack-data.csv", names)
+            Assert.Contains("LBConfig.txt", names)
+            Assert.Contains("ButtonConfig.txt", names)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PropertiesDescribeTheNotebook()
+        Dim main As RecordingSession = Ui.Main()
+        Dim path As String = MakeNotebook(main, "props")
+        Dim text As String = Ui.Run(Function()
+                                        main.LabBookPropertiesToolStripMenuItem.PerformClick()
+                                        Dim props As LBProperties = Global.LabBook.My.MyProject.Forms.LBProperties
+                                        props.SysProps.SelectedItem = "CS_NumberOfProcessors"
+                                        props.SysProps.SelectedItem = "OS_LocalDateTime"
+                                        Dim shown As String = props.Props.Text
+                                        props.Close()
+                                        Return shown
+                                    End Function)
+        Assert.Contains("Number of Pages:  2", text)
+        Assert.Contains("Total Number of Links:  1", text)
+        Assert.Contains("props.txt", text)
+        Assert.Contains(Environment.ProcessorCount.ToString(), text)
+        Assert.Contains(Today.ToLongDateString(), text)
+    End Sub
+End Class

@@ -9,6 +9,8 @@ Module Ui
     Public ReadOnly Messages As New List(Of String)
     ''' <summary>The file names that the next file dialogs are answered with; with none left a file dialog is cancelled.</summary>
     Public ReadOnly FileAnswers As New Queue(Of String)
+    ''' <summary>What the user does in the next modal windows of the program, one action a window.</summary>
+    Public ReadOnly DialogActions As New Queue(Of Action(Of Form))
     Public ReadOnly Profile As String = IO.Path.Combine(IO.Path.GetTempPath(), "LabBookTests_" & Guid.NewGuid().ToString("N"))
     ''' <summary>The messages of the main window's first start.</summary>
     Public StartMessages As String
@@ -93,6 +95,8 @@ Module Ui
                     Messages.Add(f.Text & ": " & text)
                 End SyncLock
                 If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.Close()
+            ElseIf f.Modal AndAlso f.Visible AndAlso DialogActions.Count > 0 Then
+                DialogActions.Dequeue()(f)
             ElseIf f.GetType().Name = "DialogForm" AndAlso f.Visible Then
                 Dim dialog As Object = f.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
                 If TypeOf dialog Is FileDialog Then

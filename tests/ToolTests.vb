@@ -51,6 +51,13 @@ Public Class ToolTests
                End Sub)
         Dim text As String = Ui.Run(Function() main.SessionNote.Text)
         Assert.Matches("\d+:\d+:\d+.* -> Reward given", text)
+        Assert.Matches("\\b[^0]*Reward given", Ui.Run(Function() main.SessionNote.Rtf))
+        Ui.DialogActions.Enqueue(Sub(f)
+                                     f.Controls.OfType(Of TextBox)().First().Text = "Animal asleep"
+                                     CType(f.AcceptButton, Button).PerformClick()
+                                 End Sub)
+        Ui.Run(Sub() main.User(3).PerformClick())
+        Assert.Contains("-> Animal asleep", Ui.Run(Function() main.SessionNote.Text))
         Ui.Run(Sub()
                    main.SessionNote.Text = ""
                    Dim raise = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
@@ -80,6 +87,23 @@ Public Class ToolTests
         Ui.Run(Sub()
                    counters.LabCounterReset(1).PerformClick()
                    Assert.Equal("0", counters.LabCounterLbl(1).Text)
+                   ' The shortcut letter counts, Esc takes the last key count back.
+                   counters.LabCounterShrtCt(1).Text = "b"
+                   Dim raise = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                   raise.Invoke(counters.LabCounterPlus(0), {New KeyEventArgs(Keys.B)})
+                   raise.Invoke(counters.LabCounterPlus(0), {New KeyEventArgs(Keys.B)})
+                   raise.Invoke(counters.LabCounterPlus(0), {New KeyEventArgs(Keys.Escape)})
+                   Assert.Equal("1", counters.LabCounterLbl(1).Text)
+                   main.SessionNote.Text = ""
+                   counters.LabCounterRecAll(1).Checked = True
+                   counters.LabCounterLBRec(1).PerformClick()
+               End Sub)
+        Assert.Matches("Counter 2 \(b\): \(Count= 1\) \+ 1 .*\+ 2 .*RESET 0 .*\+ 1 .*\+ 2 .*- 1 ", Ui.Run(Function() main.SessionNote.Text))
+        Ui.Run(Sub()
+                   counters.ResetCounter2HistoryToolStripMenuItem.PerformClick()
+                   Assert.Equal("0", counters.LabCounterLbl(1).Text)
+                   Assert.Equal("", DataMngmnt.CounterString(1))
+                   counters.LabCounterRecAll(1).Checked = False
                    counters.Close()
                End Sub)
     End Sub

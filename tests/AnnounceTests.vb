@@ -38,37 +38,56 @@ Public Class AnnounceTests
 End Class
 
 <Collection("UI")>
-Public Class TurningHistoryTests
+Public Class TurningSessionTests
     <Fact>
-    Public Sub HistoryDrawsAllTetrodesThenOne()
-        Ui.Main()
+    Public Sub NewTurningFileStoresEventsDrawsTheHistoryAndSavesTheSummary()
+        Dim main As RecordingSession = Ui.Main()
+        Dim file As String = IO.Path.Combine(Ui.Profile, "turning.txt")
+        Dim summary As String = IO.Path.Combine(Ui.Profile, "summary.txt")
+        For Each answer As String In {"2", "300", "1"}
+            Ui.DialogActions.Enqueue(Sub(f)
+                                         f.Controls.OfType(Of TextBox)().First().Text = answer
+                                         CType(f.AcceptButton, Button).PerformClick()
+                                     End Sub)
+        Next
+        Ui.FileAnswers.Enqueue(file)
+        Dim turn As TurnInputData = Ui.Run(Function()
+                                               main.CreateNewTurningFileToolStripMenuItem.PerformClick()
+                                               Return Global.LabBook.My.MyProject.Forms.TurnInputData
+                                           End Function)
+        Assert.StartsWith("TTVer1.1 , 2 , 300 , ", IO.File.ReadAllLines(file)(0))
+        For tt As Integer = 0 To 1
+            Dim index As Integer = tt
+            Ui.Run(Sub()
+                       DataMngmnt.TTBtn(index).PerformClick()
+                       Dim init As frmInitialCond = Global.LabBook.My.MyProject.Forms.frmInitialCond
+                       init.txtInitDirect.SelectedItem = "N"
+                       init.Inidepth.Text = CStr(100 * (index + 1))
+                       init.cmdOK.PerformClick()
+                       turn.txtNewTurns.Text = "8"
+                       turn.cmdStoreEvent.PerformClick()
+                   End Sub)
+        Next
+        Assert.Equal(2S, ArrayAsText.Get_LastEvent_Num(2))
+        Assert.Equal(500S, DataMngmnt.arrData(2, 2).TotDepth)
+        Assert.Matches("(?m)^2\*\t2\t.*\t8\tN\t500\t", IO.File.ReadAllText(file))
         Dim hist As TetHist = Ui.Run(Function()
-                                         For tt As Short = 1 To 2
-                                             For ev As Short = 1 To 3
-                                                 DataMngmnt.arrData(tt, ev).Direct = "D"
-                                                 DataMngmnt.arrData(tt, ev).TotDepth = CShort(tt * 100 * ev)
-                                                 DataMngmnt.arrData(tt, ev).TheDate = Today
-                                             Next
-                                         Next
-                                         Dim h As TetHist = Global.LabBook.My.MyProject.Forms.TetHist
-                                         h.Show()
-                                         Return h
+                                         turn.TetHistCmd.PerformClick()
+                                         Return Global.LabBook.My.MyProject.Forms.TetHist
                                      End Function)
-        Assert.True(hist.AllTetrodes)
-        Assert.Equal(6S, DataMngmnt.NbNoteNodes)
-        Assert.Contains("D", Ui.Run(Function() hist.EventsText.Text))
-        Ui.Run(Sub() hist.draw_One(2))
-        Assert.True(hist.SingleTetrode)
-        Assert.Equal(3S, DataMngmnt.NbNoteNodes)
-        Assert.Equal(2S, DataMngmnt.NoteNodes(0).TetrodeIndex)
-        Assert.True(DataMngmnt.NoteNodes(2).y > DataMngmnt.NoteNodes(0).y)
+        Assert.Equal(4S, DataMngmnt.NbNoteNodes)
+        Ui.Run(Sub()
+                   hist.TetrodeNb.Value = 1
+                   hist.DrawOne.PerformClick()
+               End Sub)
+        Assert.Equal(2S, DataMngmnt.NbNoteNodes)
+        Ui.FileAnswers.Enqueue(summary)
+        Ui.Run(Sub() turn.SaveSummaryToolStripMenuItem.PerformClick())
+        Assert.Equal(ArrayAsText.Todays_Horiz_String(), IO.File.ReadAllText(summary))
+        Assert.Contains("500", IO.File.ReadAllText(summary))
         Ui.Run(Sub()
                    hist.Close()
-                   For tt As Short = 1 To 2
-                       For ev As Short = 1 To 3
-                           DataMngmnt.arrData(tt, ev).Direct = Nothing
-                       Next
-                   Next
+                   turn.Close()
                End Sub)
     End Sub
 End Class

@@ -2,6 +2,14 @@ Imports LabBook
 
 <Collection("UI")>
 Public Class CheetahTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ui.Run(Sub()
+                   If DataMngmnt.CheetahOn Then Global.LabBook.My.MyProject.Forms.ConnectToCheetah.DisconnectBtn_Click(Nothing, EventArgs.Empty)
+               End Sub)
+    End Sub
+
     Private Shared Function Connect() As ConnectToCheetah
         Ui.Main()
         Return Ui.Run(Function()

@@ -51,7 +51,12 @@ Public Class ToolTests
                End Sub)
         Dim text As String = Ui.Run(Function() main.SessionNote.Text)
         Assert.Matches("\d+:\d+:\d+.* -> Reward given", text)
-        Assert.Matches("\\b[^0]*Reward given", Ui.Run(Function() main.SessionNote.Rtf))
+        Assert.True(Ui.Run(Function()
+                               main.SessionNote.Select(main.SessionNote.Text.IndexOf("Reward given"), 6)
+                               Dim bold As Boolean = main.SessionNote.SelectionFont.Bold
+                               main.SessionNote.Select(main.SessionNote.TextLength, 0)
+                               Return bold
+                           End Function))
         Ui.DialogActions.Enqueue(Sub(f)
                                      f.Controls.OfType(Of TextBox)().First().Text = "Animal asleep"
                                      CType(f.AcceptButton, Button).PerformClick()

@@ -3,8 +3,9 @@
 ' host programs with ActiveX servers that can't be had here. Each X.Application serves a front
 ' panel of control values for a VI path: what the code sets it keeps and returns, the clock
 ' controls count from when the panel was opened, and the starting values come from a plain
-' "name,value" text file at the VI path where one exists. ApplicationDirectory is the setting
-' LabVIEWApplicationDirectory (LabBook.exe.config), else the LabBook profile folder.
+' "name,value" text file at the VI path where one exists ("a|b|c" for a list of strings).
+' ApplicationDirectory is the setting LabVIEWApplicationDirectory (LabBook.exe.config), else the
+' LabBook profile folder.
 Imports System.IO
 
 Namespace Global.LabVIEW
@@ -53,7 +54,10 @@ Namespace Global.LabVIEW
             If System.IO.File.Exists(file) Then
                 For Each line As String In System.IO.File.ReadAllLines(file)
                     Dim comma As Integer = line.IndexOf(","c)
-                    If comma > 0 Then Panel(line.Substring(0, comma).Trim()) = line.Substring(comma + 1).Trim()
+                    If comma < 1 Then Continue For
+                    Dim value As String = line.Substring(comma + 1).Trim()
+                    ' A list control (an array of strings) is written with "|" between its items.
+                    Panel(line.Substring(0, comma).Trim()) = If(value.Contains("|"), CObj(value.Split("|"c)), value)
                 Next
             End If
         End Sub

@@ -20,3 +20,69 @@ Public Class InstrumentTests
         Ui.Run(Sub() Global.LabBook.My.MyProject.Forms.TrackerInteractionWindow.Close())
     End Sub
 End Class
+
+<Collection("UI")>
+Public Class TrackerInteractionTests
+    <Fact>
+    Public Sub InteractionWindowCopiesInfoPlotsPositionsAndSyncs()
+        Dim main As RecordingSession = Ui.Main()
+        Ui.Run(Sub() main.TrackerAloneToolStripMenuItem.PerformClick())
+        Dim window As TrackerInteractionWindow = Ui.Run(Function() Global.LabBook.My.MyProject.Forms.TrackerInteractionWindow)
+        Ui.TakeMessages()
+        Ui.Run(Sub()
+                   Assert.True(window.Visible)
+                   main.SessionNote.Text = ""
+                   window.CopyFileInfos.PerformClick()
+                   window.ZtrackerInfos.PerformClick()
+                   window.PlotTrack.Checked = True
+               End Sub)
+        Dim page As String = Ui.Run(Function() main.SessionNote.Text)
+        Assert.Contains("Track Data: Track.txt", page)
+        Assert.Contains("Resolution: 640x480", page)
+        Ui.Pump(1200)
+        Assert.Equal("320", Ui.Run(Function() window.Px.Text))
+        Ui.Run(Sub()
+                   Dim plot As Bitmap = CType(window.QuickView.Image, Bitmap)
+                   Dim dot As Integer = 0
+                   For x As Integer = CInt(plot.Width / 2) - 10 To CInt(plot.Width / 2) + 10
+                       For y As Integer = CInt(plot.Height / 2) - 10 To CInt(plot.Height / 2) + 10
+                           If plot.GetPixel(x, y).ToArgb() <> Color.White.ToArgb() Then dot += 1
+                       Next
+                   Next
+                   Assert.True(dot > 10, CStr(dot))
+                   window.PlotTrack.Checked = False
+                   DataMngmnt.TrackVi.SetControlValue("Save ?", 1)
+                   DataMngmnt.TrackVi.SetControlValue("Connected?", 1)
+                   window.TrackConnectionCheckTimer.Interval = 200
+               End Sub)
+        Ui.Pump(500)
+        Ui.Run(Sub() window.TrackConnectionCheckTimer.Interval = 600000)
+        Assert.StartsWith("LBSync:", CStr(DataMngmnt.TrackVi.GetControlValue("Event to record:")))
+        Assert.Equal("", Ui.TakeMessages())
+        Ui.Run(Sub() window.DarkRoom.Checked = True)
+        ' Gain, brightness, then shutter are chosen in turn; kernel32's Sleep between the steps
+        ' can't be had here and stops each at the code's own message.
+        Assert.Equal(3, DataMngmnt.TrackVi.GetControlValue("Attribute Name"))
+        Dim messages As String = Ui.TakeMessages()
+        Assert.True(messages.Contains("Shutter::Value --> 500") AndAlso messages.Contains("kernel32"), messages)
+        Ui.Run(Sub() main.DisconnectFromTrackerToolStripMenuItem.PerformClick())
+        Assert.False(DataMngmnt.TrackerOn)
+    End Sub
+
+    <Fact>
+    Public Sub EachTrackerKindConnectsAndDisconnects()
+        Dim main As RecordingSession = Ui.Main()
+        For Each item As ToolStripMenuItem In {main.LickAndRunToolStripMenuItem, main.TandSToolStripMenuItem, main.ImageServerToolStripMenuItem}
+            Ui.Run(Sub() item.PerformClick())
+            Assert.True(DataMngmnt.TrackerOn, item.Text)
+            Ui.Run(Sub()
+                       DataMngmnt.TrackVi.SetControlValue("Event to record:", "")
+                       main.User(0).PerformClick()
+                   End Sub)
+            Assert.Equal("Session start", DataMngmnt.TrackVi.GetControlValue("Event to record:"))
+            Ui.Run(Sub() main.DisconnectFromTrackerToolStripMenuItem.PerformClick())
+            Assert.False(DataMngmnt.TrackerOn)
+        Next
+        Ui.TakeMessages()
+    End Sub
+End Class

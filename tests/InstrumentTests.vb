@@ -86,3 +86,66 @@ Public Class TrackerInteractionTests
         Ui.TakeMessages()
     End Sub
 End Class
+
+<Collection("UI")>
+Public Class DeviceTests
+    ' The recorder's panel is declared with an interop interface that only the program can name.
+    Private Shared Function Recorder() As Object
+        Return GetType(DataMngmnt).GetField("VRvi").GetValue(Nothing)
+    End Function
+
+    <Fact>
+    Public Sub EmpathyBoxAndVideoRecordConnectTakeEventsAndDisconnect()
+        Dim main As RecordingSession = Ui.Main()
+        Ui.Run(Sub()
+                   main.ConnectToEmpathyBoxToolStripMenuItem.PerformClick()
+                   main.SingleCameraToolStripMenuItem.PerformClick()
+               End Sub)
+        Assert.True(DataMngmnt.EmpathyOn, Ui.TakeMessages())
+        Assert.True(DataMngmnt.VideoRecordOn)
+        Assert.Equal(1, DataMngmnt.EPvi.GetControlValue("Connected?"))
+        ' Events reach the recorder only while it saves.
+        Ui.Run(Sub() main.User(0).PerformClick())
+        Assert.Equal("", Recorder().GetControlValue("Comment"))
+        Recorder().SetControlValue("Save?", True)
+        Ui.Run(Sub() main.User(1).PerformClick())
+        Assert.Equal("Session end", Recorder().GetControlValue("Comment"))
+        Assert.Equal(1, Recorder().GetControlValue("Commit"))
+        Ui.Run(Sub()
+                   main.DisconnectFromVideoRecordToolStripMenuItem.PerformClick()
+                   main.ConnectToEmpathyBoxToolStripMenuItem.PerformClick()
+               End Sub)
+        Assert.False(DataMngmnt.EmpathyOn)
+        Assert.False(DataMngmnt.VideoRecordOn)
+        Assert.Equal(0, DataMngmnt.EPvi.GetControlValue("Connected?"))
+        Assert.Equal(0, Recorder().GetControlValue("Connected?"))
+    End Sub
+
+    <Fact>
+    Public Sub SoundPlayerPairsAButtonWithAnActionAndCopiesItsFiles()
+        Dim main As RecordingSession = Ui.Main()
+        Ui.Run(Sub() main.ConnectToSoundPlayerToolStripMenuItem.PerformClick())
+        Assert.True(DataMngmnt.SoundPlayerOn, Ui.TakeMessages())
+        Dim window As SoundPlayerInteractionWindow = Ui.Run(Function() Global.LabBook.My.MyProject.Forms.SoundPlayerInteractionWindow)
+        DataMngmnt.SndPvi.SetControlValue("SpecFile", "tones.txt")
+        Ui.Run(Sub()
+                   window.ButtonList.SelectedIndex = 2
+                   window.ActionList.SelectedItem = "TriggeredON"
+                   window.SetPairing.PerformClick()
+                   Assert.Equal("*Reward given -> TriggeredON" & Environment.NewLine, window.CurrentPairs.Text)
+                   main.SessionNote.Text = ""
+                   window.SndPCopyFileInfos.PerformClick()
+                   Assert.Contains("SoundSpecs File: tones.txt", main.SessionNote.Text)
+               End Sub)
+        ' The button sends its action: the mode is set, then kernel32's Sleep can't be had here.
+        Dim failure As Exception = Record.Exception(Sub() Ui.Run(Sub() main.User(2).PerformClick()))
+        Assert.Equal(1, DataMngmnt.SndPvi.GetControlValue("Mode"))
+        Assert.Contains("kernel32", failure.Message)
+        Ui.Run(Sub()
+                   DataMngmnt.UserBtn(3).Action = ""
+                   main.ConnectToSoundPlayerToolStripMenuItem.PerformClick()
+               End Sub)
+        Assert.False(DataMngmnt.SoundPlayerOn)
+        Ui.TakeMessages()
+    End Sub
+End Class

@@ -59,7 +59,7 @@ Friend Class PictureView
         Dim NoteP As String
         Dim Eos As String = "                                                  "
 
-        Dim tempfile As String = UserPath & "\temp.jpg" 'temp file used for insertion of the EXIF Information
+        Dim tempfile As String = Path.Combine(UserPath, "temp.jpg") 'temp file used for insertion of the EXIF Information (Image.Save takes no "\" mapping)
         t1 = CStr(VB.DateAndTime.Timer)
         If InStr(NoteBook_FileName, ".txt") > 0 Then
             'first clean records name for single quote characters

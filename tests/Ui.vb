@@ -95,8 +95,6 @@ Module Ui
                     Messages.Add(f.Text & ": " & text)
                 End SyncLock
                 If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.Close()
-            ElseIf f.Modal AndAlso f.Visible AndAlso DialogActions.Count > 0 Then
-                DialogActions.Dequeue()(f)
             ElseIf f.GetType().Name = "DialogForm" AndAlso f.Visible Then
                 Dim dialog As Object = f.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
                 If TypeOf dialog Is FileDialog Then
@@ -108,6 +106,8 @@ Module Ui
                         CType(field("cancelButton"), Button).PerformClick()
                     End If
                 End If
+            ElseIf f.Modal AndAlso f.Visible AndAlso DialogActions.Count > 0 Then
+                DialogActions.Dequeue()(f)
             End If
         Next
     End Sub

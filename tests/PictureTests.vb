@@ -114,3 +114,30 @@ Public Class PictureTests
         Assert.Equal("1", Ui.Run(Function() main.NbLinksLbl.Text))
     End Sub
 End Class
+
+<Collection("UI")>
+Public Class WebcamTests
+    <Fact>
+    Public Sub WebcamListsCamerasPreviewsAndRecordsAMovie()
+        Dim main As RecordingSession = Ui.Main()
+        Dim movie As String = IO.Path.Combine(Ui.Profile, "session")
+        Dim cam As MainWebCam = Ui.Run(Function()
+                                           main.TakeWebcamPicturesToolStripMenuItem.PerformClick()
+                                           Return Global.LabBook.My.MyProject.Forms.MainWebCam
+                                       End Function)
+        Ui.Run(Sub()
+                   Assert.Equal("Stand-in Camera", cam.CameraList.Text)
+                   Assert.Equal("DV Video Encoder", cam.CompressorList.Text)
+                   Assert.True(DataMngmnt.WebCamOn)
+               End Sub)
+        Ui.FileAnswers.Enqueue(movie)
+        Ui.Run(Sub() cam.StartRec.PerformClick())
+        Assert.True(Ui.Run(Function() cam.RecStatus.Visible))
+        Ui.Pump(600)
+        Ui.Run(Sub() cam.StopRec.PerformClick())
+        Dim recorded As Long = New IO.FileInfo(movie & ".wmv").Length
+        Assert.True(recorded > 320 * 240 * 3, CStr(recorded))
+        Assert.False(Ui.Run(Function() cam.RecStatus.Visible))
+        Ui.Run(Sub() cam.Close())
+    End Sub
+End Class

@@ -25,7 +25,7 @@ Public Class FormInput
         ' Save in the Data file
         If SaveToFile.Checked = True And Form_FileName <> "" Then
             Txt = Form_FileName
-            NLine = InStrRev(Txt, "\")
+            NLine = InStrRev(Replace(Txt, "/", "\"), "\") ' "/" is the separator of a path chosen in a dialog under Mono
             Path = Microsoft.VisualBasic.Left(Txt, NLine)
             ' The data file sits next to Form_FileName with "Data_" added in front of the file
             ' name. For example, C:\a\run.txt gives C:\a\Data_run.txt.

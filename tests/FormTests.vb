@@ -1,0 +1,52 @@
+Imports LabBook
+
+<Collection("UI")>
+Public Class FormTests
+    <Fact>
+    Public Sub FormIsDefinedBuiltFilledToThePageTheDataFileAndExcel()
+        Dim main As RecordingSession = Ui.Main()
+        Dim definition As String = IO.Path.Combine(Ui.Profile, "weighing")
+        Ui.FileAnswers.Enqueue(definition)
+        Dim editor As EditConfig = Ui.Run(Function()
+                                              main.DatabaseFormToolStripMenuItem.PerformClick()
+                                              Dim e As EditConfig = Global.LabBook.My.MyProject.Forms.EditConfig
+                                              e.NewFileBtn.PerformClick()
+                                              Return e
+                                          End Function)
+        Assert.StartsWith("# Write your database fields below", IO.File.ReadAllText(definition & ".txt"))
+        Dim form As FormInput = Ui.Run(Function()
+                                           editor.EditBox.Text = editor.EditBox.Text & vbLf & "3" & vbLf & "Animal" & vbLf & "Weight" & vbLf & "Remarks"
+                                           editor.SaveLoadBtn.PerformClick()
+                                           Return Global.LabBook.My.MyProject.Forms.FormInput
+                                       End Function)
+        Ui.Run(Sub()
+                   Assert.True(form.Visible)
+                   Assert.Equal("2.  Weight:", DataMngmnt.Labels(2).Text)
+                   form.RecInLabBook.Checked = True
+                   form.SaveToFile.Checked = True
+                   form.ExcelSave.Checked = True
+                   main.SessionNote.Text = ""
+                   For Each entry As String() In {New String() {"R12", "31.5", "calm"}, New String() {"R13", "29.8", "lively"}}
+                       For i As Integer = 1 To 3
+                           DataMngmnt.TextArea(i).Text = entry(i - 1)
+                       Next
+                       form.AButton.PerformClick()
+                   Next
+                   Assert.Equal("", DataMngmnt.TextArea(1).Text)
+               End Sub)
+        Assert.True(DataMngmnt.ExcelOn, Ui.TakeMessages())
+        Assert.Matches("1\.  Animal: R12[\s\S]*2\.  Weight: 29\.8", Ui.Run(Function() main.SessionNote.Text))
+        Dim data As String() = IO.File.ReadAllLines(IO.Path.Combine(Ui.Profile, "Data_weighing.txt"))
+        Assert.Equal(3, data.Length)
+        Assert.StartsWith("Date-Time" & vbTab & "1.__Animal:", data(0))
+        Assert.EndsWith("R13" & vbTab & "29.8" & vbTab & "lively" & vbTab, data(2))
+        Ui.Run(Sub()
+                   main.LastFormMenuItem.PerformClick()
+                   Assert.True(Global.LabBook.My.MyProject.Forms.FormInput.Visible)
+                   Global.LabBook.My.MyProject.Forms.FormInput.Close()
+               End Sub)
+        Assert.False(DataMngmnt.ExcelOn)
+        Dim sheet As String = IO.File.ReadAllText(IO.Path.Combine(Ui.Profile, "weighing.xlsx"))
+        Assert.Matches("\[Data\][\s\S]*Animal:[\s\S]*\tR12\t31\.5\tcalm[\s\S]*\tR13\t29\.8\tlively", sheet)
+    End Sub
+End Class

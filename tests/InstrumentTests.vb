@@ -67,6 +67,8 @@ Public Class TrackerInteractionTests
         Assert.True(messages.Contains("Shutter::Value --> 500") AndAlso messages.Contains("kernel32"), messages)
         Ui.Run(Sub() main.DisconnectFromTrackerToolStripMenuItem.PerformClick())
         Assert.False(DataMngmnt.TrackerOn)
+        DataMngmnt.TrackVi.SetControlValue("Connected?", 0)
+        DataMngmnt.TrackVi.SetControlValue("Save ?", 0)
     End Sub
 
     <Fact>

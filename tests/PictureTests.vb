@@ -76,7 +76,7 @@ Public Class PictureTests
         NewPage(main, "links")
         Dim photo As String = IO.Path.Combine(Ui.Profile, "photo.jpg")
         Dim data As String = IO.Path.Combine(Ui.Profile, "data.csv")
-        Red().Save(photo, Drawing.Imaging.ImageFormat.Jpeg)
+        Ui.Run(Sub() Red().Save(photo, Drawing.Imaging.ImageFormat.Jpeg))
         IO.File.WriteAllText(data, "1,2")
         For Each link As String() In {New String() {photo, "First photo"}, New String() {data, "The numbers"}}
             Dim answer As String() = link

@@ -86,31 +86,59 @@ Module Ui
         ready.WaitOne()
     End Sub
 
+    Private ReadOnly Answered As New HashSet(Of Form)
+    Private ReadOnly Seen As New Dictionary(Of Form, Integer)
+
+    ' Each window is answered from the message queue rather than from this tick, so that a window
+    ' the answer itself opens (a message box after a file dialog, say) is answered in turn.
     Private Sub CloseMessageBoxes(ByVal sender As Object, ByVal e As EventArgs)
+        Answered.RemoveWhere(Function(f) f.IsDisposed OrElse Not f.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-            If f.GetType().Name = "MessageBoxForm" Then
-                Dim text As String = String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)) & " " &
-                    CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f))
-                SyncLock Messages
-                    Messages.Add(f.Text & ": " & text)
-                End SyncLock
-                If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.Close()
-            ElseIf f.GetType().Name = "DialogForm" AndAlso f.Visible Then
-                Dim dialog As Object = f.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
-                If TypeOf dialog Is FileDialog Then
-                    Dim field As Func(Of String, Object) = Function(name) GetType(FileDialog).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dialog)
-                    If FileAnswers.Count > 0 Then
-                        CType(field("fileNameComboBox"), ComboBox).Text = FileAnswers.Dequeue()
-                        CType(field("openSaveButton"), Button).PerformClick()
-                    Else
-                        CType(field("cancelButton"), Button).PerformClick()
-                    End If
-                End If
-            ElseIf f.Modal AndAlso f.Visible AndAlso DialogActions.Count > 0 Then
-                DialogActions.Dequeue()(f)
-            End If
+            If Answered.Contains(f) Then Continue For
+            Dim reply As Action = Answer(f)
+            If reply Is Nothing Then Continue For
+            Answered.Add(f)
+            f.BeginInvoke(New MethodInvoker(Sub() reply()))
         Next
     End Sub
+
+    Private Function Answer(ByVal f As Form) As Action
+        If f.GetType().Name = "ThreadExceptionDialog" AndAlso f.Visible Then
+            ' An exception no handler caught: kept as a message, and the program goes on.
+            SyncLock Messages
+                Messages.Add("Unhandled: " & String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+            End SyncLock
+            Return Sub() f.DialogResult = DialogResult.Ignore
+        ElseIf f.GetType().Name = "MessageBoxForm" Then
+            Dim text As String = String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)) & " " &
+                CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f))
+            SyncLock Messages
+                Messages.Add(f.Text & ": " & text)
+            End SyncLock
+            Return Sub()
+                       If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.Close()
+                   End Sub
+        ElseIf f.GetType().Name = "DialogForm" AndAlso f.Visible Then
+            ' A file dialog fills its folder view in the background: it is answered once it has
+            ' been open for a few ticks.
+            Seen(f) = If(Seen.ContainsKey(f), Seen(f), 0) + 1
+            If Seen(f) < 6 Then Return Nothing
+            Seen.Remove(f)
+            Dim dialog As Object = f.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
+            If Not TypeOf dialog Is FileDialog Then Return Nothing
+            Dim field As Func(Of String, Object) = Function(name) GetType(FileDialog).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dialog)
+            If FileAnswers.Count = 0 Then Return Sub() CType(field("cancelButton"), Button).PerformClick()
+            Dim file As String = FileAnswers.Dequeue()
+            Return Sub()
+                       CType(field("fileNameComboBox"), ComboBox).Text = file
+                       CType(field("openSaveButton"), Button).PerformClick()
+                   End Sub
+        ElseIf f.Modal AndAlso f.Visible AndAlso DialogActions.Count > 0 Then
+            Dim act As Action(Of Form) = DialogActions.Dequeue()
+            Return Sub() act(f)
+        End If
+        Return Nothing
+    End Function
 
     ''' <summary>The messages shown since the last call.</summary>
     Public Function TakeMessages() As String

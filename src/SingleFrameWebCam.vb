@@ -81,7 +81,7 @@ Public Class SingleFrameWebCam
         Dim SaveName, linkname, Tl As String
         Dim result As DialogResult
         Dim K, linkID As Short
-        Dim tempName As String = System.IO.Path.Combine(UserPath, "temp.jpg") ' Image.Save takes no "\" mapping
+        Dim tempName As String = UserPath + "\temp.jpg"
         If Not Me.AutoName.Checked Then
             SaveFile.Title = "Save The Image in a File"
             SaveFile.Filter = "JPEG files (.jpg)|*.jpg | All Files (*.*)|*.*"

@@ -45,10 +45,7 @@ Public Class TurningSessionTests
         Dim file As String = IO.Path.Combine(Ui.Profile, "turning.txt")
         Dim summary As String = IO.Path.Combine(Ui.Profile, "summary.txt")
         For Each answer As String In {"2", "300", "1"}
-            Ui.DialogActions.Enqueue(Sub(f)
-                                         f.Controls.OfType(Of TextBox)().First().Text = answer
-                                         CType(f.AcceptButton, Button).PerformClick()
-                                     End Sub)
+            Ui.AnswerInput(answer)
         Next
         Ui.FileAnswers.Enqueue(file)
         Dim turn As TurnInputData = Ui.Run(Function()

@@ -93,10 +93,7 @@ Public Class CheetahTests
         Dim window As CheetahInteractionWindow = Ui.Run(Function() Global.LabBook.My.MyProject.Forms.CheetahInteractionWindow)
         Dim reply As String = ""
         client.SendCommand("-StartRecording", reply)
-        Ui.DialogActions.Enqueue(Sub(f)
-                                     f.Controls.OfType(Of TextBox)().First().Text = "Spikes TT2"
-                                     CType(f.AcceptButton, Button).PerformClick()
-                                 End Sub)
+        Ui.AnswerInput("Spikes TT2")
         Ui.Run(Sub()
                    Assert.True(window.Visible)
                    Assert.Equal(10, window.CheetahCheckTimer.Interval \ 60000)
@@ -127,8 +124,7 @@ Public Class CheetahTests
                                           Return f
                                       End Function)
         Dim input As TimerInput = Ui.Run(Function()
-                                             Dim raise = GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                             raise.Invoke(lab.LabTimerLbl(2), {EventArgs.Empty})
+                                             Ui.Raise(lab.LabTimerLbl(2), "OnClick", EventArgs.Empty)
                                              Return Global.LabBook.My.MyProject.Forms.TimerInput
                                          End Function)
         Ui.Run(Sub()

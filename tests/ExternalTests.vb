@@ -76,8 +76,7 @@ Public Class ExternalTests
                    matlab.ClearHistoryToolStripMenuItem.PerformClick()
                    matlab.ExecuteScriptToolStripMenuItem.PerformClick()
                    matlab.InpCmd.Text = "b - 2"
-                   Dim raise = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                   raise.Invoke(matlab.InpCmd, {New KeyEventArgs(Keys.Enter)})
+                   Ui.Raise(matlab.InpCmd, "OnKeyDown", New KeyEventArgs(Keys.Enter))
                    matlab.SaveHistoryToolStripMenuItem.PerformClick()
                End Sub)
         Dim history As String = IO.File.ReadAllText(saved)

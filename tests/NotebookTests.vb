@@ -1,41 +1,55 @@
 Imports LabBook
 
-<Collection("UI")>
-Public Class NotebookTests
-    <Fact>
-    Public Sub SavedNotebookReopensWithItsPagesTitlesAndLinks()
-        Dim main As RecordingSession = Ui.Main()
-        Dim path As String = IO.Path.Combine(Ui.Profile, "book.txt")
+Module Notebooks
+    ''' <summary>A saved notebook of two pages with titles, plain and bold text, and a linked data file on page 2.</summary>
+    Public Function MakeNotebook(ByVal main As RecordingSession, ByVal name As String) As String
+        Dim path As String = IO.Path.Combine(Ui.Profile, name & ".txt")
+        Dim linked As String = IO.Path.Combine(Ui.Profile, name & "-data.csv")
+        IO.File.WriteAllText(linked, "1,2,3")
         Ui.Run(Sub()
                    DataMngmnt.NoteBook_FileName = path
                    DataMngmnt.NBRecords = 0
                    For page As Short = 1 To 2
                        DataMngmnt.CurrRecordDisplayed = page
                        main.ClearRecord()
-                       main.TiTleBox.Text = "Page title " & page
-                       main.SessionNote.Text = "Text of page " & page
+                       main.TiTleBox.Text = "Title " & page
+                       main.SessionNote.Text = "Plain line " & page & vbLf
+                       main.SessionNote.SelectionStart = main.SessionNote.TextLength
+                       main.SessionNote.SelectionFont = New Font(main.SessionNote.Font, FontStyle.Bold)
+                       main.SessionNote.SelectedText = "Bold words " & page
                        main.CommitNote()
                    Next
                    DataMngmnt.SessionRecords(2).NLINKS = 1
-                   DataMngmnt.SessionRecords(2).Links(1) = "picture.jpg"
-                   DataMngmnt.SessionRecords(2).LinksCaptions(1) = "A caption"
+                   DataMngmnt.SessionRecords(2).Links(1) = linked
+                   DataMngmnt.SessionRecords(2).LinksCaptions(1) = "Raw data"
                    main.AutoSave_NoteBook()
                End Sub)
-        Assert.StartsWith("""Ver1.2"",6,", IO.File.ReadAllLines(path)(0))
         Ui.TakeMessages()
+        Return path
+    End Function
+End Module
+
+<Collection("UI")>
+Public Class NotebookTests
+    <Fact>
+    Public Sub SavedNotebookReopensWithItsPagesTitlesAndLinks()
+        Dim main As RecordingSession = Ui.Main()
+        Dim path As String = MakeNotebook(main, "book")
+        Assert.StartsWith("""Ver1.2"",6,", IO.File.ReadAllLines(path)(0))
         Ui.Run(Sub()
                    DataMngmnt.NBRecords = 0
                    DataMngmnt.SessionRecords(1).Title = ""
                    DataMngmnt.SessionRecords(2).NLINKS = 0
+                   DataMngmnt.SessionRecords(2).Notes = ""
                    main.Open_GivenNotebook(path)
                End Sub)
         Dim messages As String = Ui.TakeMessages()
         Assert.DoesNotContain("rror", messages)
         Assert.Equal(2, DataMngmnt.NBRecords)
-        Assert.Equal("Page title 1", DataMngmnt.SessionRecords(1).Title.Trim())
-        Assert.Contains("Text of page 2", DataMngmnt.SessionRecords(2).Notes)
-        Assert.Equal("picture.jpg", DataMngmnt.SessionRecords(2).Links(1))
-        Assert.Equal("A caption", DataMngmnt.SessionRecords(2).LinksCaptions(1))
+        Assert.Equal("Title 1", DataMngmnt.SessionRecords(1).Title.Trim())
+        Assert.Contains("Bold words 2", DataMngmnt.SessionRecords(2).Notes)
+        Assert.Equal(IO.Path.Combine(Ui.Profile, "book-data.csv"), DataMngmnt.SessionRecords(2).Links(1))
+        Assert.Equal("Raw data", DataMngmnt.SessionRecords(2).LinksCaptions(1))
         Ui.Run(Sub() IO.File.Delete(path & ".Lock"))
     End Sub
 End Class
@@ -101,32 +115,6 @@ End Class
 
 <Collection("UI")>
 Public Class ExportTests
-    Private Function MakeNotebook(ByVal main As RecordingSession, ByVal name As String) As String
-        Dim path As String = IO.Path.Combine(Ui.Profile, name & ".txt")
-        Dim linked As String = IO.Path.Combine(Ui.Profile, name & "-data.csv")
-        IO.File.WriteAllText(linked, "1,2,3")
-        Ui.Run(Sub()
-                   DataMngmnt.NoteBook_FileName = path
-                   DataMngmnt.NBRecords = 0
-                   For page As Short = 1 To 2
-                       DataMngmnt.CurrRecordDisplayed = page
-                       main.ClearRecord()
-                       main.TiTleBox.Text = "Title " & page
-                       main.SessionNote.Text = "Plain line " & page & vbLf
-                       main.SessionNote.SelectionStart = main.SessionNote.TextLength
-                       main.SessionNote.SelectionFont = New Font(main.SessionNote.Font, FontStyle.Bold)
-                       main.SessionNote.SelectedText = "Bold words " & page
-                       main.CommitNote()
-                   Next
-                   DataMngmnt.SessionRecords(2).NLINKS = 1
-                   DataMngmnt.SessionRecords(2).Links(1) = linked
-                   DataMngmnt.SessionRecords(2).LinksCaptions(1) = "Raw data"
-                   main.AutoSave_NoteBook()
-               End Sub)
-        Ui.TakeMessages()
-        Return path
-    End Function
-
     <Fact>
     Public Sub ExportsToRtfHtmlAndRawText()
         Dim main As RecordingSession = Ui.Main()

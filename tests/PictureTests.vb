@@ -81,10 +81,7 @@ Public Class PictureTests
         For Each link As String() In {New String() {photo, "First photo"}, New String() {data, "The numbers"}}
             Dim answer As String() = link
             Ui.FileAnswers.Enqueue(answer(0))
-            Ui.DialogActions.Enqueue(Sub(f)
-                                         f.Controls.OfType(Of TextBox)().First().Text = answer(1)
-                                         CType(f.AcceptButton, Button).PerformClick()
-                                     End Sub)
+            Ui.AnswerInput(answer(1))
             Ui.Run(Sub() main.LinkAFile.PerformClick())
         Next
         Assert.Contains("Link Comment: ", Ui.Run(Function() main.SessionNote.Text))

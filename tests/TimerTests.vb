@@ -47,8 +47,7 @@ Public Class TimerTests
         Ui.DialogActions.Enqueue(pick(1))
         Ui.DialogActions.Enqueue(pick(3))
         Dim input As TimerInput = Ui.Run(Function()
-                                             Dim raise = GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                             raise.Invoke(lab.LabTimerLbl(1), {EventArgs.Empty})
+                                             Ui.Raise(lab.LabTimerLbl(1), "OnClick", EventArgs.Empty)
                                              Return Global.LabBook.My.MyProject.Forms.TimerInput
                                          End Function)
         Ui.Run(Sub()

@@ -57,16 +57,12 @@ Public Class ToolTests
                                main.SessionNote.Select(main.SessionNote.TextLength, 0)
                                Return bold
                            End Function))
-        Ui.DialogActions.Enqueue(Sub(f)
-                                     f.Controls.OfType(Of TextBox)().First().Text = "Animal asleep"
-                                     CType(f.AcceptButton, Button).PerformClick()
-                                 End Sub)
+        Ui.AnswerInput("Animal asleep")
         Ui.Run(Sub() main.User(3).PerformClick())
         Assert.Contains("-> Animal asleep", Ui.Run(Function() main.SessionNote.Text))
         Ui.Run(Sub()
                    main.SessionNote.Text = ""
-                   Dim raise = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                   raise.Invoke(main.User(0), {New KeyEventArgs(Keys.D2)})
+                   Ui.Raise(main.User(0), "OnKeyDown", New KeyEventArgs(Keys.D2))
                End Sub)
         Assert.Contains("-> Session end", Ui.Run(Function() main.SessionNote.Text))
     End Sub
@@ -94,10 +90,9 @@ Public Class ToolTests
                    Assert.Equal("0", counters.LabCounterLbl(1).Text)
                    ' The shortcut letter counts, Esc takes the last key count back.
                    counters.LabCounterShrtCt(1).Text = "b"
-                   Dim raise = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                   raise.Invoke(counters.LabCounterPlus(0), {New KeyEventArgs(Keys.B)})
-                   raise.Invoke(counters.LabCounterPlus(0), {New KeyEventArgs(Keys.B)})
-                   raise.Invoke(counters.LabCounterPlus(0), {New KeyEventArgs(Keys.Escape)})
+                   Ui.Raise(counters.LabCounterPlus(0), "OnKeyDown", New KeyEventArgs(Keys.B))
+                   Ui.Raise(counters.LabCounterPlus(0), "OnKeyDown", New KeyEventArgs(Keys.B))
+                   Ui.Raise(counters.LabCounterPlus(0), "OnKeyDown", New KeyEventArgs(Keys.Escape))
                    Assert.Equal("1", counters.LabCounterLbl(1).Text)
                    main.SessionNote.Text = ""
                    counters.LabCounterRecAll(1).Checked = True

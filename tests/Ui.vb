@@ -140,6 +140,19 @@ Module Ui
         Return Nothing
     End Function
 
+    ''' <summary>Raises a control's event as the user's action does, e.g. Raise(box, "OnKeyDown", keys).</summary>
+    Public Sub Raise(ByVal control As Control, ByVal handler As String, ByVal e As EventArgs)
+        GetType(Control).GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {e})
+    End Sub
+
+    ''' <summary>Types the text into the next input box and accepts it.</summary>
+    Public Sub AnswerInput(ByVal text As String)
+        DialogActions.Enqueue(Sub(f)
+                                  f.Controls.OfType(Of TextBox)().First().Text = text
+                                  CType(f.AcceptButton, Button).PerformClick()
+                              End Sub)
+    End Sub
+
     ''' <summary>The messages shown since the last call.</summary>
     Public Function TakeMessages() As String
         SyncLock Messages

@@ -464,7 +464,7 @@ Module DataMngmnt
             Dim filename As String = file_name
             ' Strip N directories off the filename and name of current dir
             For i As Integer = 1 To N
-                Pos = filename.LastIndexOf("\")
+                Pos = Replace(filename, "/", "\").LastIndexOf("\") ' "/" is the separator of a path chosen in a dialog under Mono
                 If Pos > 0 Then
                     filename = filename.Substring(0, Pos - 1)
                 Else

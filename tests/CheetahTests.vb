@@ -97,6 +97,7 @@ Public Class CheetahTests
         Ui.Run(Sub()
                    Assert.True(window.Visible)
                    Assert.Equal(10, window.CheetahCheckTimer.Interval \ 60000)
+                   Assert.Equal("Ini File: ...share/LabBook\CheetahInteraction.ini", window.CIIniFileName.Text)
                    window.ChangeSpikeWindowNameToolStripMenuItem.PerformClick()
                    window.CISync.Checked = True
                    window.CheetahCheckTimer.Interval = 200

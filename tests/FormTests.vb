@@ -48,5 +48,50 @@ Public Class FormTests
         Assert.False(DataMngmnt.ExcelOn)
         Dim sheet As String = IO.File.ReadAllText(IO.Path.Combine(Ui.Profile, "weighing.xlsx"))
         Assert.Matches("\[Data\][\s\S]*Animal:[\s\S]*\tR12\t31\.5\tcalm[\s\S]*\tR13\t29\.8\tlively", sheet)
+
+        ' A second form is defined with New... while the first one is loaded.
+        Ui.FileAnswers.Enqueue(IO.Path.Combine(Ui.Profile, "feeding"))
+        Ui.Run(Sub()
+                   main.DatabaseFormToolStripMenuItem.PerformClick()
+                   editor = Global.LabBook.My.MyProject.Forms.EditConfig
+                   editor.NewFileBtn.PerformClick()
+                   editor.EditBox.Text = editor.EditBox.Text & vbLf & "1" & vbLf & "Food"
+                   editor.SaveLoadBtn.PerformClick()
+                   DataMngmnt.TextArea(1).Text = "seeds"
+                   Global.LabBook.My.MyProject.Forms.FormInput.AButton.PerformClick()
+                   Global.LabBook.My.MyProject.Forms.FormInput.Close()
+               End Sub)
+        Assert.DoesNotContain("Unhandled", Ui.TakeMessages())
+        Assert.EndsWith("seeds" & vbTab, IO.File.ReadAllLines(IO.Path.Combine(Ui.Profile, "Data_feeding.txt")).Last())
+    End Sub
+
+    <Fact>
+    Public Sub PageTemplateIsMadeSavedAsAnotherAndOpenedInTheEditor()
+        Dim main As RecordingSession = Ui.Main()
+        Dim first As String = IO.Path.Combine(Ui.Profile, "mouse")
+        Dim second As String = IO.Path.Combine(Ui.Profile, "rat")
+        Ui.FileAnswers.Enqueue(first)
+        Ui.Run(Sub()
+                   main.TemplateToolStripMenuItem.PerformClick()
+                   Dim editor As EditConfig = Global.LabBook.My.MyProject.Forms.EditConfig
+                   editor.NewFileBtn.PerformClick()
+                   editor.EditBox.Text = editor.EditBox.Text & vbLf & "Mouse:"
+                   editor.SaveLoadBtn.PerformClick()
+               End Sub)
+        Assert.EndsWith("Mouse:", IO.File.ReadAllText(first & ".txt"))
+        Ui.FileAnswers.Enqueue(second)
+        Ui.FileAnswers.Enqueue(first & ".txt")
+        Dim opened As String = Ui.Run(Function()
+                                          main.TemplateToolStripMenuItem.PerformClick()
+                                          Dim editor As EditConfig = Global.LabBook.My.MyProject.Forms.EditConfig
+                                          editor.SaveAsBtn.PerformClick()
+                                          editor.OpenConfigBtn.PerformClick()
+                                          Dim text As String = editor.Text
+                                          editor.CancelBtn.PerformClick()
+                                          Return text
+                                      End Function)
+        Assert.DoesNotContain("Unhandled", Ui.TakeMessages())
+        Assert.EndsWith("Mouse:", IO.File.ReadAllText(second & ".txt"))
+        Assert.Equal(first & ".txt", opened)
     End Sub
 End Class

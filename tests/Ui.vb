@@ -11,7 +11,8 @@ Module Ui
     Public ReadOnly FileAnswers As New Queue(Of String)
     ''' <summary>What the user does in the next modal windows of the program, one action a window.</summary>
     Public ReadOnly DialogActions As New Queue(Of Action(Of Form))
-    Public ReadOnly Profile As String = IO.Path.Combine(IO.Path.GetTempPath(), "LabBookTests_" & Guid.NewGuid().ToString("N"))
+    ''' <summary>A new profile folder, as deep as the program's own (~/.local/share/LabBook).</summary>
+    Public ReadOnly Profile As String = IO.Path.Combine(IO.Path.GetTempPath(), "LabBookTests_" & Guid.NewGuid().ToString("N"), ".local", "share", "LabBook")
     ''' <summary>The messages of the main window's first start.</summary>
     Public StartMessages As String
     Private context As SynchronizationContext

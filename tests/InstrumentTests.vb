@@ -74,9 +74,11 @@ Public Class TrackerInteractionTests
     <Fact>
     Public Sub EachTrackerKindConnectsAndDisconnects()
         Dim main As RecordingSession = Ui.Main()
+        Ui.TakeMessages()
         For Each item As ToolStripMenuItem In {main.LickAndRunToolStripMenuItem, main.TandSToolStripMenuItem, main.ImageServerToolStripMenuItem}
             Ui.Run(Sub() item.PerformClick())
             Assert.True(DataMngmnt.TrackerOn, item.Text)
+            Assert.Equal("", Ui.TakeMessages())
             Ui.Run(Sub()
                        DataMngmnt.TrackVi.SetControlValue("Event to record:", "")
                        main.User(0).PerformClick()
@@ -85,7 +87,6 @@ Public Class TrackerInteractionTests
             Ui.Run(Sub() main.DisconnectFromTrackerToolStripMenuItem.PerformClick())
             Assert.False(DataMngmnt.TrackerOn)
         Next
-        Ui.TakeMessages()
     End Sub
 End Class
 

@@ -217,7 +217,7 @@ Module ArrayAsText
 
 
         'GET FILENAME
-        Dim mFileName As String = DataMngmnt.StrFileName
+        Dim mFileName As String = DataMngmnt.ElecTurningFileName
         If IsNothing(mFileName) Then mFileName = "Temp File:  Not yet named" & vbTab & Today
 
         '

@@ -21,6 +21,7 @@ Friend Class TurnInputData
             'if the user didn't cancel file open or creation
         Else 'the user canceled any file opening: 
             Me.Close()
+            Exit Sub
         End If
 
         ' some variables defined to keep track of the Buttontabs and the labels 
@@ -679,7 +680,7 @@ ErrorHandler:
 
         txtNewDepth.Text = vbNullString
         txtNewDirection.Text = vbNullString
-        txtNewTurns.Text = vbNullString
+        txtNewTurns.Text = ""
         txtNewDate.Text = vbNullString
         txtNewNotes.Text = vbNullString
         RadioButton1.Checked = False

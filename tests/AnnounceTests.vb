@@ -53,6 +53,12 @@ Public Class TurningSessionTests
                                                Return Global.LabBook.My.MyProject.Forms.TurnInputData
                                            End Function)
         Assert.StartsWith("TTVer1.1 , 2 , 300 , ", IO.File.ReadAllLines(file)(0))
+        Ui.TakeMessages()
+        Ui.Run(Sub()
+                   Assert.False(Global.LabBook.My.MyProject.Forms.frmInitialCond.Visible)
+                   turn.cmdStoreEvent.PerformClick()
+               End Sub)
+        Assert.Contains("There is no datum to store", Ui.TakeMessages())
         For tt As Integer = 0 To 1
             Dim index As Integer = tt
             Ui.Run(Sub()
@@ -81,10 +87,25 @@ Public Class TurningSessionTests
         Ui.FileAnswers.Enqueue(summary)
         Ui.Run(Sub() turn.SaveSummaryToolStripMenuItem.PerformClick())
         Assert.Equal(ArrayAsText.Todays_Horiz_String(), IO.File.ReadAllText(summary))
+        Assert.StartsWith(file, IO.File.ReadAllText(summary))
         Assert.Contains("500", IO.File.ReadAllText(summary))
         Ui.Run(Sub()
                    hist.Close()
                    turn.Close()
                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CancelledOpenAndCreateLeaveLabBookRunning()
+        Dim main As RecordingSession = Ui.Main()
+        Ui.TakeMessages()
+        For Each answer As String In {"2", "300", "1"}
+            Ui.AnswerInput(answer)
+        Next
+        For Each item As ToolStripMenuItem In {main.StartTurningSessionToolStripMenuItem, main.CreateNewTurningFileToolStripMenuItem, main.StartTurningSessionToolStripMenuItem}
+            Ui.Run(Sub() item.PerformClick())
+            Assert.False(Ui.Run(Function() Global.LabBook.My.MyProject.Forms.TurnInputData.Visible))
+        Next
+        Assert.DoesNotContain("Unhandled", Ui.TakeMessages())
     End Sub
 End Class

@@ -50,9 +50,9 @@ Public Class ConnectToMatlab
             ConnectBtn.Enabled = True
             DisconnectBtn.Enabled = False
 
-            ' The COM reference is released before the field is cleared, then a collection runs so
+            ' A COM reference is released before the field is cleared, then a collection runs so
             ' no wrapper keeps the session.
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(Matlab)
+            If System.Runtime.InteropServices.Marshal.IsComObject(Matlab) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(Matlab)
             Matlab = Nothing
             GC.Collect()
             MatlabInteraction.Close()

@@ -50,6 +50,33 @@ Public Class ExternalTests
         Assert.Contains("Undefined function or variable 'y'", CStr(DataMngmnt.Matlab.Execute("y + 1")))
     End Sub
 
+    <Fact>
+    Public Sub MatlabConfirmSeesTheSessionAndDisconnectEndsIt()
+        Dim main As RecordingSession = Ui.Main()
+        ConnectMatlab()
+        Dim confirm As Func(Of String) = Function()
+                                              Ui.TakeMessages()
+                                              Ui.Run(Sub()
+                                                         Global.LabBook.My.MyProject.Forms.ConnectToMatlab.Show()
+                                                         Global.LabBook.My.MyProject.Forms.ConnectToMatlab.IPconfirmBtn.PerformClick()
+                                                     End Sub)
+                                              Return Ui.TakeMessages()
+                                          End Function
+        Assert.Contains("Matlab is running", confirm())
+        Ui.Run(Sub()
+                   Dim connect As ConnectToMatlab = Global.LabBook.My.MyProject.Forms.ConnectToMatlab
+                   connect.DisconnectBtn.PerformClick()
+                   Assert.False(connect.Visible)
+                   Assert.False(Global.LabBook.My.MyProject.Forms.MatlabInteraction.Visible)
+               End Sub)
+        Assert.False(DataMngmnt.MatlabOn)
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+        Assert.Contains("Matlab is not running", confirm())
+        Dim again As MatlabInteraction = ConnectMatlab()
+        Assert.True(Ui.Run(Function() again.Visible))
+    End Sub
+
     Private Function ConnectMatlab() As MatlabInteraction
         If Not DataMngmnt.MatlabOn Then
             Ui.Run(Sub()

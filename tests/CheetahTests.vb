@@ -77,6 +77,8 @@ Public Class CheetahTests
         Assert.True(Ui.Run(Function() Drawn(center.DataBox)) > 20)
         Ui.Run(Sub()
                    center.AudioBox.Checked = True
+                   ' The GO button keeps its drawn size: Mono draws no caption on the button the font scaling shrank.
+                   Assert.Equal(New Size(55, 28), center.SendComButton.Size)
                    center.Command.Text = "-GetDASState"
                    center.SendComButton.PerformClick()
                    Assert.Equal("0 Recording", center.MessageArea.Text)

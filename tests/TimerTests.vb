@@ -33,6 +33,13 @@ Public Class TimerTests
         Ui.Run(Sub() lab.SRLabTimer(0).PerformClick())
         Assert.Equal("0:0:0", Ui.Run(Function() lab.LabTimerLbl(0).Text))
         Assert.Equal("", Ui.Run(Function() lab.LabTimerComment(0).Text))
+        ' Each readout's text fits its label: Mono's Label draws nothing of a text taller than its box.
+        Ui.Run(Sub()
+                   For i As Short = 0 To 2
+                       Dim needed As Size = TextRenderer.MeasureText(lab.LabTimerLbl(i).Text, lab.LabTimerLbl(i).Font)
+                       Assert.True(needed.Height <= lab.LabTimerLbl(i).ClientSize.Height AndAlso needed.Width <= lab.LabTimerLbl(i).ClientSize.Width, needed.ToString() & " in " & lab.LabTimerLbl(i).ClientSize.ToString())
+                   Next
+               End Sub)
     End Sub
 
     <Fact>

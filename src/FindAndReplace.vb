@@ -47,6 +47,9 @@ Public Class FindAndReplace
                         ret = TXTPage.Find(FindText, Start, RichTextBoxFinds.None)
                     End If
                 End If
+                ' Mono's Find returns the match without selecting it, so the match, or nothing, is
+                ' selected here.
+                If ret >= 0 Then TXTPage.Select(ret, FindText.Length) Else TXTPage.SelectionLength = 0
 
                 'Check if I have highlighted String
                 If TXTPage.SelectionLength <> 0 Then
@@ -69,6 +72,8 @@ Public Class FindAndReplace
                         p1 = 1
                         p2 = NBRecords
                     End If
+                    ' The page on screen is saved first, so text typed since the last save is kept.
+                    RecordingSession.CommitNote()
                     For i = p1 To p2
                         CurrRecordDisplayed = i
                         RecordingSession.DisplayRecord(i)
@@ -93,6 +98,7 @@ Public Class FindAndReplace
                                     ret = TXTPage.Find(FindText, ret, RichTextBoxFinds.None)
                                 End If
                             End If
+                            If ret >= 0 Then TXTPage.Select(ret, FindText.Length) Else TXTPage.SelectionLength = 0
                             If TXTPage.SelectionLength <> 0 Then
                                 TXTPage.SelectedText = ReplaceText
                                 Nb += 1

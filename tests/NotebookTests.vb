@@ -178,3 +178,53 @@ Public Class ExportTests
         Assert.Contains(Today.ToLongDateString(), text)
     End Sub
 End Class
+
+<Collection("UI")>
+Public Class FindAndReplaceTests
+    <Fact>
+    Public Sub FindNextReplaceAndReplaceAllOnThePage()
+        Dim main As RecordingSession = Ui.Main()
+        MakeNotebook(main, "find")
+        Dim find As FindAndReplace = Ui.Run(Function()
+                                                DataMngmnt.CurrRecordDisplayed = 1
+                                                main.DisplayRecord(1)
+                                                main.SessionNote.Text = "cat dog cat bird cat"
+                                                main.FindReplaceMenuItem.PerformClick()
+                                                Dim f As FindAndReplace = Global.LabBook.My.MyProject.Forms.FindAndReplace
+                                                f.FindBox.Text = "cat"
+                                                Return f
+                                            End Function)
+        Dim found As List(Of String) = Ui.Run(Function()
+                                                   Dim selections As New List(Of String)
+                                                   For n As Integer = 1 To 3
+                                                       find.FindNext.PerformClick()
+                                                       selections.Add(main.SessionNote.SelectionStart & "+" & main.SessionNote.SelectionLength)
+                                                   Next
+                                                   find.FindNext.PerformClick()
+                                                   Return selections
+                                               End Function)
+        Assert.Equal({"0+3", "8+3", "17+3"}, found)
+        Assert.Contains("The text cat was not found on this page.", Ui.TakeMessages())
+        Ui.Run(Sub()
+                   find.FindNext.PerformClick()
+                   find.ReplaceBox.Text = "fox"
+                   find.Replace.PerformClick()
+               End Sub)
+        Assert.StartsWith("fox dog cat bird cat", Ui.Run(Function() main.SessionNote.Text))
+        ' Replace All keeps the text typed since the page was last saved.
+        Ui.Run(Sub()
+                   main.SessionNote.Text = "cat dog cat bird cat"
+                   find.ReplaceBox.Text = "cow"
+                   find.ReplaceAll.PerformClick()
+               End Sub)
+        Assert.Contains("Found 3 occurrence(s)", Ui.TakeMessages())
+        Assert.StartsWith("cow dog cow bird cow", Ui.Run(Function() main.SessionNote.Text))
+        Assert.Contains("cow dog cow bird cow", DataMngmnt.SessionRecords(1).Notes)
+        Ui.Run(Sub()
+                   find.FindBox.Text = "zebra"
+                   find.FindNext.PerformClick()
+                   find.Close()
+               End Sub)
+        Assert.Contains("The text zebra was not found on this page.", Ui.TakeMessages())
+    End Sub
+End Class

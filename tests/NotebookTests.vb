@@ -119,13 +119,19 @@ Public Class ExportTests
     Public Sub ExportsToRtfHtmlAndRawText()
         Dim main As RecordingSession = Ui.Main()
         Dim path As String = MakeNotebook(main, "export")
-        Microsoft.Win32.Registry.ClassesRoot.CreateSubKey("word.application").Close()
-        Ui.Run(Sub()
-                   main.ExportRTF.PerformClick()
-                   main.SimpleToolStripMenuItem.PerformClick()
-                   main.FullToolStripMenuItem.PerformClick()
-                   main.ExportToRawTextToolStripMenuItem.PerformClick()
-               End Sub)
+        ' Full HTML export needs Word registered: the key is made for this test alone where it is missing.
+        Dim hadWord As Boolean = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("word.application") IsNot Nothing
+        If Not hadWord Then Microsoft.Win32.Registry.ClassesRoot.CreateSubKey("word.application").Close()
+        Try
+            Ui.Run(Sub()
+                       main.ExportRTF.PerformClick()
+                       main.SimpleToolStripMenuItem.PerformClick()
+                       main.FullToolStripMenuItem.PerformClick()
+                       main.ExportToRawTextToolStripMenuItem.PerformClick()
+                   End Sub)
+        Finally
+            If Not hadWord Then Microsoft.Win32.Registry.ClassesRoot.DeleteSubKey("word.application")
+        End Try
         Dim messages As String = Ui.TakeMessages()
         Assert.DoesNotContain("rror", messages)
         Dim rtf As String = IO.File.ReadAllText(path.Replace(".txt", ".rtf"))

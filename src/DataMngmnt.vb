@@ -403,11 +403,11 @@ Module DataMngmnt
         Dim NewPath As String
 
         'Extract the Filename without path (via last "\")
-        Dim ShortFname As String = Fname.Substring(Fname.LastIndexOf("\") + 1)
+        Dim ShortFname As String = Fname.Substring(Fname.Replace("/", "\").LastIndexOf("\") + 1) ' "/" is the separator of a path chosen in a dialog under Mono
 
         ' InStrRev is 1-based and returns 0 when there is no backslash, so a notebook name without
         ' a folder skips the notebook-folder test.
-        upPos = InStrRev(NoteBook_FileName, "\")
+        upPos = InStrRev(Replace(NoteBook_FileName, "/", "\"), "\")
 
         If fso.FileExists(Fname) Then
             StdFormFilePath = Fname
@@ -418,7 +418,7 @@ Module DataMngmnt
         If upPos > 0 Then
             localpath = Left(NoteBook_FileName, upPos)
             'Test for 1 path level down (in case editing within subdirs)
-            upPos = InStrRev(Fname, "\")
+            upPos = InStrRev(Replace(Fname, "/", "\"), "\")
             ' For example, with notebook "C:\Lab\nb.lbk" and Fname "D:\old\form.txt", this tests
             ' "C:\Lab\form.txt".
             NewPath = localpath & Right(Fname, Len(Fname) - upPos)
@@ -464,7 +464,7 @@ Module DataMngmnt
             Dim filename As String = file_name
             ' Strip N directories off the filename and name of current dir
             For i As Integer = 1 To N
-                Pos = Replace(filename, "/", "\").LastIndexOf("\") ' "/" is the separator of a path chosen in a dialog under Mono
+                Pos = filename.Replace("/", "\").LastIndexOf("\") ' "/" is the separator of a path chosen in a dialog under Mono
                 If Pos > 0 Then
                     filename = filename.Substring(0, Pos - 1)
                 Else

@@ -209,7 +209,7 @@ Public Class EditConfig
         If EditConfig_FileName <> String.Empty Then
             ' The dialog starts in the folder of the current file, or in UserPath when no file is
             ' open.
-            SaveConfigFileDialog.InitialDirectory = EditConfig_FileName.Substring(0, Replace(EditConfig_FileName, "/", "\").LastIndexOf("\"))
+            SaveConfigFileDialog.InitialDirectory = EditConfig_FileName.Substring(0, EditConfig_FileName.Replace("/", "\").LastIndexOf("\"))
         Else
             SaveConfigFileDialog.InitialDirectory = UserPath
         End If
@@ -245,7 +245,7 @@ Public Class EditConfig
         OpenConfigFileDialog.Filter = "Text Files (*.txt)|*.txt|All Files (*.*)|*.*"
         OpenConfigFileDialog.FileName = ""
         If EditConfig_FileName <> String.Empty Then
-            OpenConfigFileDialog.InitialDirectory = EditConfig_FileName.Substring(0, Replace(EditConfig_FileName, "/", "\").LastIndexOf("\")) ' "/" is the separator of a path chosen in a dialog under Mono
+            OpenConfigFileDialog.InitialDirectory = EditConfig_FileName.Substring(0, EditConfig_FileName.Replace("/", "\").LastIndexOf("\")) ' "/" is the separator of a path chosen in a dialog under Mono
         Else
             OpenConfigFileDialog.InitialDirectory = UserPath
         End If

@@ -86,7 +86,7 @@ Friend Class LinkView
                         DestDir = strstopdir.Substring(2)
                         ' This keeps the last backslash and the name. For "C:\a\b.jpg", NB=5 and
                         ' Right takes 6 characters, giving "\b.jpg".
-                        NB = InStrRev(fichier, "\")
+                        NB = InStrRev(Replace(fichier, "/", "\"), "\") ' "/" is the separator of a path chosen in a dialog under Mono
                         LinkFile = DestDir.Replace("""", String.Empty) & Strings.Right(fichier, Len(fichier) - NB + 1)
                         File.Delete(LinkFile)
                         File.Copy(fichier, LinkFile)

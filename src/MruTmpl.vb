@@ -319,11 +319,11 @@ Public Class TmplList
         ' This keeps the last three path parts, for example "C:\a\b\c\d.tpl" gives "b\c\d.tpl".
         ' Each Substring(0, i - 1) also drops the character just before the separator. With fewer
         ' separators the whole name is returned.
-        Dim i As Integer = file_name.LastIndexOf("\")
+        Dim i As Integer = file_name.Replace("/", "\").LastIndexOf("\") ' "/" is the separator of a path chosen in a dialog under Mono
         If i > 0 Then
-            Dim j As Integer = file_name.Substring(0, i - 1).LastIndexOf("\")
+            Dim j As Integer = file_name.Substring(0, i - 1).Replace("/", "\").LastIndexOf("\")
             If j > 0 Then
-                Dim k As Integer = file_name.Substring(0, j - 1).LastIndexOf("\")
+                Dim k As Integer = file_name.Substring(0, j - 1).Replace("/", "\").LastIndexOf("\")
                 If Not (k < 0) Then
                     Return file_name.Substring(k + 1)
                 End If

@@ -179,8 +179,8 @@ Partial Friend Class RecordingSession
                         End Select
                     Loop
 
-                    ' Only the file name after the last backslash is shown.
-                    UpdateTitleBar(" ::: Using config file " & Filename.Substring(Filename.LastIndexOf("\") + 1))
+                    ' Only the file name after the last backslash or "/" is shown.
+                    UpdateTitleBar(" ::: Using config file " & Filename.Substring(Filename.Replace("/", "\").LastIndexOf("\") + 1))
 
                     If otherdirectives <> String.Empty Then
                         MsgBox("The following configuration file directive(s) were not recognized: " & (otherdirectives), ErrorMsgBoxStyle)
@@ -499,7 +499,7 @@ End_ReadConfigFile:
                         PrintLine(FL, astring)
                         For NTOC = 1 To SessionRecords(PageN).NLINKS
                             ' we only keep the file name here = the last tokem
-                            Dim xx As Short = CShort(InStrRev(SessionRecords(PageN).Links(NTOC), "\"))
+                            Dim xx As Short = CShort(InStrRev(Replace(SessionRecords(PageN).Links(NTOC), "/", "\"), "\")) ' "/" is the separator of a path chosen in a dialog under Mono
                             Dim zz As String = SessionRecords(PageN).Links(NTOC).Substring(xx)
                             astring = "<a href=" & Quote & zz & Quote & ">" _
                                       & SessionRecords(PageN).LinksCaptions(NTOC) & "</a><br>"

@@ -194,7 +194,7 @@ NextColor:
 
                     For iLks = 1 To DataMngmnt.SessionRecords(j).NLINKS
                         filepath = DataMngmnt.GetFileLocation(DataMngmnt.SessionRecords(j).Links(iLks), False)
-                        PPos = filepath.LastIndexOf("\")
+                        PPos = filepath.Replace("/", "\").LastIndexOf("\") ' "/" is the separator of a path chosen in a dialog under Mono
                         FileName = filepath.Substring(PPos + 1)
                         ' Only the part after the last backslash is used as the link target.
                         ' Backslashes become "/" because "\" starts an RTF control word.
@@ -289,7 +289,7 @@ NextColor:
             For iLks = 1 To DataMngmnt.SessionRecords(i).NLINKS
                 ProgressBar.Increment(1)
                 filepath = DataMngmnt.GetFileLocation(DataMngmnt.SessionRecords(i).Links(iLks), False)
-                PPos = filepath.LastIndexOf("\")
+                PPos = filepath.Replace("/", "\").LastIndexOf("\") ' "/" is the separator of a path chosen in a dialog under Mono
                 FileName = filepath.Substring(PPos + 1)
                 s1 = ">> {\field{\*\fldinst{HYPERLINK " + Chr(34) + Replace(FileName, "\", "/") & Chr(34) + "}}{\fldrslt{\ul " & DataMngmnt.SessionRecords(i).LinksCaptions(iLks) & "}}} \par"
                 fs.Write(IB(s1 & Environment.NewLine), 0, IB(s1 & Environment.NewLine).Length)

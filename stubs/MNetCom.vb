@@ -136,7 +136,8 @@ Namespace Global.MNetCom
                     PostedEvents.Add(obj)
                     Return ""
                 Case "-getdatadirectory"
-                    Return IO.Path.Combine(IO.Path.GetTempPath(), "AcquisitionData", connectTime.ToString("yyyy-MM-dd_HH-mm-ss"))
+                    ' The server's data folder exists while it runs.
+                    Return IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "AcquisitionData", connectTime.ToString("yyyy-MM-dd_HH-mm-ss"))).FullName
                 Case "-getadrange"
                     If Not objects.Contains(obj) Then Return Nothing
                     Return "32767 -32768"

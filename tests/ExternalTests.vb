@@ -126,7 +126,7 @@ Public Class ExternalTests
         Assert.True(DataMngmnt.BBoxOn, Ui.TakeMessages())
         Dim box As BBoxInteractionWindow = Ui.Run(Function() Global.LabBook.My.MyProject.Forms.BBoxInteractionWindow)
         Assert.Equal("Left", Ui.Run(Function() DataMngmnt.BBoxBtn(0).Text))
-        Assert.Equal("Ini File: ...share/LabBook\BBoxInteraction.ini", Ui.Run(Function() box.IniFileName.Text))
+        Assert.Matches("^Ini File: \.\.\.share/LabBook[/\\]BBoxInteraction\.ini$", Ui.Run(Function() box.IniFileName.Text))
         DataMngmnt.BBoxvi.SetControlValue("LastLabBookMessage", "Lever 2 pressed")
         Ui.Pump(1500)
         Assert.Contains("->BtnBox: Lever 2 pressed", Ui.Run(Function() main.SessionNote.Text))

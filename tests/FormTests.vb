@@ -79,6 +79,7 @@ Public Class FormTests
                    editor.SaveLoadBtn.PerformClick()
                End Sub)
         Assert.EndsWith("Mouse:", IO.File.ReadAllText(first & ".txt"))
+        Assert.Contains(" ...share/LabBook/mouse.txt", Ui.Run(Function() String.Join("|", main.PageTemplateToolStripMenuItem.DropDownItems.Cast(Of ToolStripItem).Select(Function(m) m.Text))))
         Ui.FileAnswers.Enqueue(second)
         Ui.FileAnswers.Enqueue(first & ".txt")
         Dim opened As String = Ui.Run(Function()

@@ -52,6 +52,21 @@ Public Class NotebookTests
         Assert.Equal("Raw data", DataMngmnt.SessionRecords(2).LinksCaptions(1))
         Ui.Run(Sub() IO.File.Delete(path & ".Lock"))
     End Sub
+
+    <Fact>
+    Public Sub LinkedFileMovedWithItsNotebookIsFoundInTheNotebookFolder()
+        Dim folder As String = IO.Path.Combine(Ui.Profile, "moved")
+        IO.Directory.CreateDirectory(folder)
+        IO.File.WriteAllText(IO.Path.Combine(folder, "trace.csv"), "1,2")
+        Ui.Main()
+        Dim found As String = Ui.Run(Function()
+                                         DataMngmnt.NoteBook_FileName = IO.Path.Combine(folder, "book.txt")
+                                         Dim location As String = DataMngmnt.GetFileLocation("/old/place/trace.csv", True)
+                                         DataMngmnt.NoteBook_FileName = ""
+                                         Return location
+                                     End Function)
+        Assert.Equal(IO.Path.Combine(folder, "trace.csv"), found)
+    End Sub
 End Class
 
 <Collection("UI")>
@@ -138,10 +153,11 @@ Public Class ExportTests
         Assert.StartsWith("{\rtf1", rtf)
         Assert.Matches("Title 2[\s\S]*\\b[\s\S]*Bold words 2", rtf)
         Assert.Equal(rtf.Count(Function(c) c = "{"c), rtf.Count(Function(c) c = "}"c))
+        Assert.Contains("HYPERLINK ""export-data.csv""", rtf)
         Dim simple As String = IO.File.ReadAllText(path.Replace(".txt", "-simple.html"))
         Assert.Contains("<A HREF=#P2>", simple)
         Assert.Contains("Bold words 1", simple)
-        Assert.Contains("<a href=""export-data.csv"">Raw data</a>", simple.Replace(Ui.Profile & "/", ""))
+        Assert.Contains("<a href=""export-data.csv"">Raw data</a>", simple)
         Dim full As String = IO.File.ReadAllText(path.Replace(".txt", "-full.html"))
         Assert.Matches("<b>[^<]*Bold words 2", full)
         Dim raw As String = IO.File.ReadAllText(path.Replace(".txt", "-RawTxt.txt"))

@@ -91,15 +91,28 @@ Public Class PictureTests
                                           Return Global.LabBook.My.MyProject.Forms.LinkView
                                       End Function)
         Assert.Contains("not supported for display", Ui.TakeMessages())
+        ' With the acquisition server connected, the recaptioned photo is also copied to its data folder.
+        Dim server As ConnectToCheetah = Ui.Run(Function() Global.LabBook.My.MyProject.Forms.ConnectToCheetah)
         Ui.Run(Sub()
                    Assert.Equal("The numbers", view.LinkCaption.Text)
                    view.PrevLink.PerformClick()
                    Assert.Equal("First photo", view.LinkCaption.Text)
                    Assert.NotNull(view.LinkIm.Image)
+                   server.Show()
+                   server.ServerName.Text = "localhost"
+                   server.ConnectBtn.PerformClick()
+                   DataMngmnt.CopyLinkImageFile = True
                    view.LinkCaption.Text = "Renamed photo"
                    view.LinkUpdate.PerformClick()
                End Sub)
+        Dim folder As String = ""
+        server.mNetComClient.SendCommand("-GetDataDirectory", folder)
+        Ui.Run(Sub()
+                   DataMngmnt.CopyLinkImageFile = False
+                   server.DisconnectBtn_Click(Nothing, EventArgs.Empty)
+               End Sub)
         Assert.Equal("Renamed photo", Caption(photo))
+        Assert.Equal("Renamed photo", Caption(IO.Path.Combine(folder.Substring(2), "photo.jpg")))
         Assert.Equal("Renamed photo", DataMngmnt.SessionRecords(DataMngmnt.CurrRecordDisplayed).LinksCaptions(1))
         Ui.Run(Sub()
                    view.DeleteLink.PerformClick()

@@ -1,8 +1,8 @@
 ' Plain stand-in for the Matlab host program (its Automation server can't be had here). It serves
-' CreateObject("Matlab.Application") and, while the program holds it, GetObject(, "Matlab.Application")
-' (stubs/RunningObjects.vb). Execute evaluates what it can of a command (numbers, + - * / ^,
-' parentheses, pi, sqrt, names assigned earlier, several statements split by ; or ,) and answers in
-' Matlab's console form; anything else gets an error text.
+' CreateObject("Matlab.Application") and, while the program holds it, GetObject(,
+' "Matlab.Application") (stubs/RunningObjects.vb). Execute evaluates what it can of a command
+' (numbers, + - * / ^, parentheses, pi, sqrt, names assigned earlier, several statements split by ;
+' or ,) and answers in Matlab's console form; anything else gets an error text.
 Imports System.Globalization
 Imports System.Text.RegularExpressions
 

@@ -52,7 +52,7 @@ Public Class ExternalTests
 
     <Fact>
     Public Sub MatlabConfirmSeesTheSessionAndDisconnectEndsIt()
-        Dim main As RecordingSession = Ui.Main()
+        Ui.Main()
         ConnectMatlab()
         Dim confirm As Func(Of String) = Function()
                                               Ui.TakeMessages()

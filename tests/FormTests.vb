@@ -89,6 +89,7 @@ Public Class FormTests
                                           editor.OpenConfigBtn.PerformClick()
                                           Dim text As String = editor.Text
                                           editor.CancelBtn.PerformClick()
+                                          main.NoTemplateToolStripMenuItem.PerformClick()
                                           Return text
                                       End Function)
         Assert.DoesNotContain("Unhandled", Ui.TakeMessages())

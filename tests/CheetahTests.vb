@@ -10,7 +10,7 @@ Public Class CheetahTests
                End Sub)
     End Sub
 
-    Private Shared Function Connect() As ConnectToCheetah
+    Friend Shared Function Connect() As ConnectToCheetah
         Ui.Main()
         Return Ui.Run(Function()
                           Dim c As ConnectToCheetah = Global.LabBook.My.MyProject.Forms.ConnectToCheetah

@@ -92,15 +92,12 @@ Public Class PictureTests
                                       End Function)
         Assert.Contains("not supported for display", Ui.TakeMessages())
         ' With the acquisition server connected, the recaptioned photo is also copied to its data folder.
-        Dim server As ConnectToCheetah = Ui.Run(Function() Global.LabBook.My.MyProject.Forms.ConnectToCheetah)
+        Dim server As ConnectToCheetah = CheetahTests.Connect()
         Ui.Run(Sub()
                    Assert.Equal("The numbers", view.LinkCaption.Text)
                    view.PrevLink.PerformClick()
                    Assert.Equal("First photo", view.LinkCaption.Text)
                    Assert.NotNull(view.LinkIm.Image)
-                   server.Show()
-                   server.ServerName.Text = "localhost"
-                   server.ConnectBtn.PerformClick()
                    DataMngmnt.CopyLinkImageFile = True
                    view.LinkCaption.Text = "Renamed photo"
                    view.LinkUpdate.PerformClick()

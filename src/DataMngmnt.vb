@@ -468,7 +468,7 @@ Module DataMngmnt
                 If Pos > 0 Then
                     filename = filename.Substring(0, Pos - 1)
                 Else
-                    Return filename
+                    Return file_name
                 End If
             Next
             Return file_name.Substring(Pos + 1)

@@ -353,6 +353,13 @@ End_ReadConfigFile:
         ' Only the family name and size carry over; the style of the previous font is not passed
         ' on.
         Title.Font = New Font(ThisFont.Name, FontSetSize)
+        ' Mono measures in whole pixels and its Label draws nothing of a line taller than the box, so
+        ' the size is taken down until the text's height measures inside the box.
+        g = Title.CreateGraphics
+        Do While g.MeasureString(Title.Text, Title.Font).Height > Title.ClientSize.Height
+            Title.Font = New Font(ThisFont.Name, Title.Font.SizeInPoints * 0.98F)
+        Loop
+        g.Dispose()
 
     End Sub
 

@@ -126,6 +126,27 @@ Public Class NotebookMenuTests
         Assert.Contains("Last words", IO.File.ReadAllText(second))
         Assert.True(IO.File.Exists(IO.Path.Combine(Ui.Profile, "Temp_menu-b.txt")), messages)
     End Sub
+
+    <Fact>
+    Public Sub WindowTitleNamesANotebookTwoFoldersDownAndTheLastThreePartsOfADeeperOne()
+        Dim main As RecordingSession = Ui.Main()
+        Dim shallow As String = IO.Path.Combine(IO.Path.GetTempPath(), "LabBookTitle_" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(shallow)
+        Ui.FileAnswers.Enqueue(IO.Path.Combine(shallow, "lab"))
+        Ui.Run(Sub() main.FileNew.PerformClick())
+        Dim ending As String = IO.Path.GetFileName(shallow) & "/lab.txt"
+        Assert.EndsWith(ending, Ui.Run(Function() main.Text.Split(New String() {" : Template"}, StringSplitOptions.None)(0)))
+        Assert.EndsWith(ending, Ui.Run(Function() main.Title.Text))
+        Ui.FileAnswers.Enqueue(IO.Path.Combine(Ui.Profile, "deep"))
+        Ui.Run(Sub() main.FileNew.PerformClick())
+        Assert.StartsWith("LabBook: ...share/LabBook/deep.txt", Ui.Run(Function() main.Text))
+        Assert.Equal("...share/LabBook/deep.txt", Ui.Run(Function() main.Title.Text))
+        ' The title box's font is fitted to the box: Mono's Label draws nothing of a text taller than its box.
+        Dim needed As Integer = Ui.Run(Function() TextRenderer.MeasureText(main.Title.Text, main.Title.Font).Height)
+        Assert.InRange(needed, 1, Ui.Run(Function() main.Title.ClientSize.Height))
+        Ui.TakeMessages()
+        IO.Directory.Delete(shallow, True)
+    End Sub
 End Class
 
 <Collection("UI")>

@@ -27,7 +27,7 @@ Public Class Audio
         AudioRec.BackColor = Color.Green
         Autoname.Checked = True
         ' StartAudio returns an MCI error code, so any nonzero value closes the form.
-        If StartAudio() Then Close()
+        If StartAudio() Then Close() : Exit Sub
         MicroOn = True ' the responsibility of closing the mic in entirely on the Audio form
     End Sub
 

@@ -218,10 +218,8 @@ Friend Class CheetahCommandCenter
                 Next ich
                 MessageArea.Text = "Averages: " & CStr(MeanMax(0)) & CStr(MeanMin(0)) & " " & "*" & " " & CStr(MeanMax(1)) & CStr(MeanMin(1)) & " " & "*" & " " & CStr(MeanMax(2)) & CStr(MeanMin(2)) & " " & "*" & " " & CStr(MeanMax(3)) & CStr(MeanMin(3)) & " " & "*" & " "
 
-                ' While this is set, InpRange_ValueChanged returns at once, so the steps below
-                ' change only the controls and reach neither InpRange() nor the acquisition system
-                ' from here.
-                Me.HoldInpRangeChange = True
+                ' Each step below goes through InpRange_ValueChanged, which keeps InpRange() and
+                ' the acquisition system in step with the controls.
                 ' Shrink by STEPCHANGE when the averaged peaks stay inside half the range. For
                 ' example, at range 100 a MeanMax of 40 (below 50) gives 95.
                 If MeanMax(0) < (0.5 * (Me.InpRange1.Value)) Or MeanMin(0) > (-(0.5) * (Me.InpRange1.Value)) Then
@@ -251,7 +249,6 @@ Friend Class CheetahCommandCenter
                 If MeanMax(3) > (1 * (Me.InpRange4.Value)) Or MeanMin(3) < (-1 * (Me.InpRange4.Value)) Then
                     InpRange4.Value += 2 * STEPCHANGE
                 End If
-                Me.HoldInpRangeChange = False
             End If
         End If
         For i = 1 To 127

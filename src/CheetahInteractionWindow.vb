@@ -7,7 +7,7 @@ Public Class CheetahInteractionWindow
     Const MAXCHECK As Integer = 120
     Dim ComDelayTime As Integer 'In milliseconds
     Dim SpikeWindowName As String
-    Dim Enable As Boolean
+    Dim Enable As Boolean = True ' An ini file without an Enable directive leaves the window enabled
     Dim CIIniFile As String 'Filename and path
 
     Private Sub CheetahInteractionWindow_Load(sender As Object, e As System.EventArgs) Handles Me.Load

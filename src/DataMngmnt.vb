@@ -452,6 +452,13 @@ Module DataMngmnt
     End Function
 
     ''' <summary>
+    ''' Text as it stands inside RTF markup: "\", "{" and "}" are escaped.
+    ''' </summary>
+    Public Function RtfText(ByVal s As String) As String
+        Return Replace(Replace(Replace(s, "\", "\\"), "{", "\{"), "}", "\}")
+    End Function
+
+    ''' <summary>
     ''' Returns "" for Nothing and the input unchanged when N &lt; 1.
     ''' </summary>
     Public Function StripFileName(ByVal file_name As String, ByVal N As Integer) As String

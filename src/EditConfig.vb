@@ -88,6 +88,7 @@ Public Class EditConfig
                 Exit Sub
             End If
         End If
+        TextEdited = False ' discarding was confirmed, so the close asks no more
         Me.Close()
     End Sub
 

@@ -1,8 +1,8 @@
 Public Class FindAndReplace
 
     ''' <summary>
-    ''' Pos is where the next Find Next starts: one past the last match, or 0 for the top of the
-    ''' page.
+    ''' Pos is where the next Find Next starts: one past the last match or replacement, or 0 for the
+    ''' top of the page.
     ''' </summary>
     Private Pos As Integer
     Private Page As Integer
@@ -138,7 +138,7 @@ Err:    MsgBox("An error occured while searching the LabBook" & Environment.NewL
             ' When Pos has reached the end of the page text in entire-book mode, skip straight to
             ' the next page.
             ret = ((Pos = RecordingSession.SessionNote.Text.Length) And EntireLabBook.Checked And cnt <= NBRecords)
-            If ret = True Then GoTo jo30
+            If ret = True Then cnt += 1 : GoTo jo30
 
             If CaseSensitive.Checked = True Then
                 If WholeWord.Checked = True Then
@@ -189,8 +189,8 @@ jo30:
     Private Sub Replace_Click(sender As Object, e As EventArgs) Handles Replace.Click
 
         ' Step back over the match that Find Next has just selected, so the search finds it again
-        ' and replaces it.
-        If Pos - FindBox.Text.Length >= 0 Then
+        ' and replaces it. After a Replace nothing is selected and the search goes on from Pos.
+        If Pos - FindBox.Text.Length >= 0 And RecordingSession.SessionNote.SelectionLength > 0 Then
             Pos = Pos - FindBox.Text.Length
         End If
         If CaseSensitive.Checked = True Then
@@ -207,7 +207,9 @@ jo30:
             End If
         End If
         RecordingSession.SessionNote.Focus()
-        If Pos = -1 Then Pos = 0
+        ' The next search starts after the inserted text, so a replacement that holds the search
+        ' text is not found again.
+        If Pos = -1 Then Pos = 0 Else Pos += ReplaceBox.Text.Length
 
     End Sub
 

@@ -71,6 +71,7 @@ Public Class FormInput
             DFile = MessageBox.Show("No Output Checked: Do you want to cancel the data entry on this form?", "Are you sure?", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             If DFile = Windows.Forms.DialogResult.Yes Then
                 Me.Close()
+                Exit Sub ' the fields are kept if the close is cancelled
             Else
                 Exit Sub
             End If
@@ -99,10 +100,10 @@ Public Class FormInput
         End If
 
         ' These choices are restored by FormInput_Load the next time the form opens. The Excel
-        ' choice is not kept.
+        ' choice is not kept, and the workbook stays open while the close is cancelled.
         out_labbook = RecInLabBook.Checked
         out_datafile = SaveToFile.Checked
-        If ExcelOn Then
+        If ExcelOn And Not e.Cancel Then
             oBook.Save()
             oBook.Close()
             oExcel = Nothing
@@ -183,14 +184,16 @@ Public Class FormInput
                 Next j
                 ExcelSave.Text = "Save to Excel SpreadSheet"
             End If
-            oBook.Save()
+            If ExcelOn Then oBook.Save()
         Catch ex As Exception
+            ' The connection is dropped before the box is unchecked, so the handler that this
+            ' raises saves nothing.
+            ExcelOn = False
             ExcelSave.Checked = False
             MsgBox("Error while creating of updating the excel sheet:" & System.Environment.NewLine & ex.Message)
             oExcel = Nothing
             oBook = Nothing
             oSheet = Nothing
-            ExcelOn = False
         End Try
     End Sub
 End Class

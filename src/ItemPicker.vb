@@ -7,7 +7,7 @@ Public Class ItemPicker
             SelectedItem = ItemList.SelectedIndex + 1
         End Get
         Set(ByVal value As Integer)
-            ItemList.SetSelected(value, True)
+            ItemList.SetSelected(value - 1, True) ' the same one-based position the getter returns
         End Set
 
     End Property

@@ -5,8 +5,8 @@ Imports Microsoft.VisualBasic.FileIO
 Public Class LBSequencer
 
     ''' <summary>
-    ''' This holds records 0 to 100, filled in order by the loader; NCommands is how many are in
-    ''' use.
+    ''' This holds records 0 to 100 at first and grows as the loader fills it in order; NCommands
+    ''' is how many are in use.
     ''' </summary>
     Dim CRecs(100) As ComRecord
     Public SeqLoaded As Boolean
@@ -67,7 +67,7 @@ Public Class LBSequencer
                     ' the rest of this tick still runs and logs the failed command.
                     SeqTimer.Interval = 1
                     SeqTimer.Enabled = False
-                    MsgBox("Command failed:" & tmp_str & " .. Sequence aborted")
+                    MsgBox("Command failed:" & CRecs(CurComIdx).Command & " .. Sequence aborted")
                 End If
                 CmdResp_str = vbNewLine & CRecs(CurComIdx).Command & " ...: " & cmdtmp_str
             End If
@@ -214,8 +214,8 @@ Public Class LBSequencer
     End Sub
 
     Sub StartSeq_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StartSeq.Click
-        'Start the experimental sequence from the start
-        If SeqLoaded Then
+        'Start the experimental sequence from the start; a file with no commands runs nothing
+        If SeqLoaded And NCommands > 0 Then
             ' The first record also waits its own delay before it runs.
             SeqTimer.Interval = CRecs(0).Delay
             CurComIdx = 0
@@ -344,6 +344,7 @@ Public Class LBSequencer
                                 GoTo NotValid
                             Else
                                 skip_fields = 0
+                                If NCommands > UBound(CRecs) Then ReDim Preserve CRecs(NCommands)
                                 If SeqType = "MIX" Then
                                     ' In a mixed sequence the type column is optional. A leading C
                                     ' or M uses up one column; otherwise the record defaults to C
@@ -362,6 +363,8 @@ Public Class LBSequencer
                                 ElseIf SeqType = "ALLM" Then
                                     CRecs(NCommands).Type = "M"
                                 End If
+                                ' A type column leaves fewer than three fields for the record.
+                                If Fields.Length <= skip_fields + 2 Then GoTo NotValid
 
                                 If Fields(skip_fields) <> "" Then
 

@@ -2,7 +2,7 @@ Partial Public Class LabCounters
 
     ''' <summary>
     ''' Index of the counter last raised by a shortcut key, or -1 when there is nothing to undo.
-    ''' Button clicks never set it, so ESC/Backspace undo only key counts.
+    ''' Button clicks never set it, so ESC/Backspace undo only key counts; minus and reset clear it.
     ''' </summary>
     Private LastCounterIndx As Int16
 
@@ -48,11 +48,11 @@ Partial Public Class LabCounters
             ' Check if the key is the labcounter key, otherwise return
             For i = 0 To 4
                 If LabCounterShrtCt(i).Text.Length > 0 Then
-                    ' Letter key codes are upper-case, so pressing A gives "a" here; a shortcut
-                    ' typed as upper case never matches. The loop does not stop at a match, so two
+                    ' Letter key codes are upper-case, so both sides are lowered; a shortcut typed
+                    ' as "A" or "a" counts on the A key. The loop does not stop at a match, so two
                     ' boxes with the same letter both count, and the higher index becomes the undo
                     ' target.
-                    If LCase(Chr(KeyCode)) = LabCounterShrtCt(i).Text.Substring(0, 1) Then
+                    If LCase(Chr(KeyCode)) = LCase(LabCounterShrtCt(i).Text.Substring(0, 1)) Then
                         CurrentCount = DataMngmnt.CounterVal(i) + 1
                         LabCounterLbl(i).Text = CurrentCount
                         DataMngmnt.CounterVal(i) = CurrentCount
@@ -82,6 +82,7 @@ Partial Public Class LabCounters
             LabCounterLbl(index).Text = CurrentCount
             DataMngmnt.CounterVal(index) = CurrentCount
             DataMngmnt.CounterString(index) = DataMngmnt.CounterString(index) & "- " & CurrentCount & " [" & RecordingSession.GetTime(True) & "], "
+            LastCounterIndx = -1 ' the count changed, so ESC has no key count to undo
             LabCounterPlus(index).Focus()
         End If
     End Sub
@@ -96,6 +97,7 @@ Partial Public Class LabCounters
             DataMngmnt.CounterVal(index) = 0
             ' The history is kept and marked with a RESET entry; only the Tools menu clears it.
             DataMngmnt.CounterString(index) = DataMngmnt.CounterString(index) & "RESET 0 [" & RecordingSession.GetTime(True) & "], "
+            LastCounterIndx = -1
             LabCounterPlus(index).Focus()
         End If
     End Sub

@@ -68,8 +68,8 @@ Friend Class LinkView
                 fichier = GetFileLocation(SessionRecords(CurrRecordDisplayed).Links(CInt(LinkNB.Text)), False)
                 If InStr(LCase(fichier), ".jpg") Then
                     ' The shown image is released before the file is replaced. DisplayLink reloads
-                    ' it at the end.
-                    LinkIm.Image.Dispose()
+                    ' it at the end. There is none when the last display failed.
+                    If Not IsNothing(LinkIm.Image) Then LinkIm.Image.Dispose()
                     Dim myphoto As New ExifWorks(fichier)
                     myphoto.Description = LinkCaption.Text
                     ' The photo is read from fichier, so it is written to temp.jpg first and
@@ -156,7 +156,11 @@ Friend Class LinkView
         fichier = GetFileLocation(LinkName.Text, False)
         If libre > 0 And fichier <> String.Empty Then
             fs = New FileStream(fichier, FileMode.Open, FileAccess.Read)
-            LinkIm.Image = Image.FromStream(DirectCast(fs, Stream))
+            ' An image needs its stream while it is used, so a copy is shown and the file is
+            ' released.
+            Using img As Image = Image.FromStream(DirectCast(fs, Stream))
+                LinkIm.Image = New Bitmap(img)
+            End Using
             fs.Close()
         Else
             LinkIm.Image = Nothing
@@ -165,6 +169,7 @@ Friend Class LinkView
         Exit Sub
 ' Any error while loading clears the picture instead of keeping the previous one.
 L0:
+        If Not IsNothing(fs) Then fs.Close()
         LinkIm.Image = Nothing
         MsgBox("An error occured while displaying this link", MsgBoxStyle.OkOnly, Nothing)
     End Sub

@@ -99,12 +99,13 @@ FailedInit:
     End Sub
 
     ''' <summary>
-    ''' The capture always pairs the chosen camera with the first audio input device.
+    ''' The capture pairs the chosen camera with the first audio input device, or with none when
+    ''' the computer has no audio input.
     ''' </summary>
     Private Sub PreviewX(ByVal d As Integer)
 
         ' Start capture
-        captureX = New Capture(filtersX.VideoInputDevices(d), filtersX.AudioInputDevices(0))
+        captureX = New Capture(filtersX.VideoInputDevices(d), If(filtersX.AudioInputDevices.Count > 0, filtersX.AudioInputDevices(0), Nothing))
         captureX.PreviewWindow = picOutput
         DataMngmnt.WebCamOn = True
     End Sub
@@ -133,6 +134,7 @@ FailedInit:
             ' the difference is elapsed days. For example, a start of 10:15:00 and a now of
             ' 10:16:30 give about 0.00104, shown as 0:1:30 because the parts are not zero-padded.
             s = "" : RecTime = TimeOfDay.ToOADate - RecStartTime.ToOADate
+            If RecTime < 0 Then RecTime += 1 ' the recording went past midnight
             TS = Hour(Date.FromOADate(RecTime)) & ":" & Minute(Date.FromOADate(RecTime)) & ":" & Second(Date.FromOADate(RecTime)) 'only time
             s = s & "RecordingTime: " & TS
             sBar.Text = s
@@ -182,6 +184,7 @@ FailedInit:
         garbageGrfx.ReleaseHdc(bmDC)
         grfx.Dispose()
         garbageGrfx.Dispose()
+        bmp1.Dispose()
         Return bm
     End Function
 

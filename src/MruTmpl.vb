@@ -132,8 +132,8 @@ Public Class MruList
     ' Return 0 if the file name is not present.
     Private Function FileNameIndex(ByVal file_name As String) As Integer
         For i As Integer = 1 To m_FileNames.Count
-            ' This is an exact, case-sensitive match.
-            If m_FileNames.Item(i).ToString = file_name Then Return i
+            ' The match ignores case, as the collection's keys do.
+            If m_FileNames.Item(i).ToString.ToLower = file_name.ToLower Then Return i
         Next i
 
         Return 0
@@ -292,7 +292,7 @@ Public Class TmplList
     ' Return 0 if the file name is not present.
     Private Function FileNameIndex(ByVal file_name As String) As Integer
         For i As Integer = 1 To t_FileNames.Count
-            If t_FileNames.Item(i).ToString = file_name Then Return i
+            If t_FileNames.Item(i).ToString.ToLower = file_name.ToLower Then Return i ' ignores case, as the keys do
         Next i
 
         Return 0
@@ -401,8 +401,7 @@ Public Class AnnList
         If t_FileNames.Count > 0 Then
             t_FileNames.Add(file_name, file_name,
                 t_FileNames.Item(1))
-            t_FileDates.Add(file_date, CStr(file_date),
-                t_FileDates.Item(1))
+            t_FileDates.Add(file_date, CStr(file_date), 1)
         Else
             t_FileNames.Add(file_name, file_name)
             t_FileDates.Add(file_date, CStr(file_date))

@@ -74,10 +74,10 @@ Friend Class PictureView
                     ' copy carrying the caption.
                     Im.Image.Save(tempfile, System.Drawing.Imaging.ImageFormat.Jpeg)
                     'Now try to insert the EXIF info into the copy of the jpg file
-                    Dim exif As New ExifWorks(tempfile)
-                    exif.Description = PicCaption.Text
-                    exif.SaveAs(PicPath, System.Drawing.Imaging.ImageFormat.Jpeg)
-                    exif.Dispose()
+                    Using exif As New ExifWorks(tempfile)
+                        exif.Description = PicCaption.Text
+                        exif.SaveAs(PicPath, System.Drawing.Imaging.ImageFormat.Jpeg)
+                    End Using
                     System.IO.File.Delete(tempfile)
                 Case 1
                     'Gif format
@@ -100,10 +100,10 @@ Friend Class PictureView
                     PicPath = VB.Left(NoteBook_FileName, TxtSlash - 1) & "_ClipImage_" & t1 & ".jpg"
                     Im.Image.Save(tempfile, System.Drawing.Imaging.ImageFormat.Jpeg)
                     'Now try to insert the EXIF info into the copy of the jpg file
-                    Dim exif As New ExifWorks(tempfile)
-                    exif.Description = PicCaption.Text
-                    exif.SaveAs(PicPath, System.Drawing.Imaging.ImageFormat.Jpeg)
-                    exif.Dispose()
+                    Using exif As New ExifWorks(tempfile)
+                        exif.Description = PicCaption.Text
+                        exif.SaveAs(PicPath, System.Drawing.Imaging.ImageFormat.Jpeg)
+                    End Using
                     System.IO.File.Delete(tempfile)
             End Select
 
@@ -130,7 +130,7 @@ Friend Class PictureView
             SessionRecords(CurrRecordDisplayed).Links(NN + 1) = PicPath
             SessionRecords(CurrRecordDisplayed).LinksCaptions(NN + 1) = PicCaption.Text
             RecordingSession.NbLinksLbl.Text = NN + 1
-            NoteP = vbCrLf & "Clipboard Link- " & PicViewTime & " -> " & PicCaption.Text
+            NoteP = vbCrLf & "Clipboard Link- " & PicViewTime & " -> " & RtfText(PicCaption.Text)
             ' The last three characters of the RTF are cut off so the note lands inside the
             ' document. The appended \par} closes the group again.
             RecordingSession.SessionNote.Rtf = RecordingSession.SessionNote.Rtf.Substring(0, RecordingSession.SessionNote.Rtf.Length - 3) & NoteP & "\par}"

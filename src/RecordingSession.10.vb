@@ -340,6 +340,7 @@ genErr: MsgBox("Tracker and Sound Connection Error: " & Err.Number & vbCrLf & "D
                 ' ImageServerOn to decide whether to open the tracker interaction window.
                 ImageServerOn = True
                 ConnectToTracker("ImageServer2.Application", MELDALIXImageServerPath)
+                ImageServerOn = TrackerOn ' cleared again when the connect failed or was refused
             End If
         Else
             MsgBox(" ... Already connected to Cheetah ...", WarningMsgBoxStyle)

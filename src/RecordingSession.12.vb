@@ -228,7 +228,7 @@ Partial Friend Class RecordingSession
                 End If
             End Using
         Catch
-            MsgBox("Error Reading template file:" & filepath & Environment.NewLine & "Line: " & textline(0) & Environment.NewLine & Err.Description, ErrorMsgBoxStyle)
+            MsgBox("Error Reading template file:" & filepath & Environment.NewLine & "Line: " & If(IsNothing(textline), "", textline(0)) & Environment.NewLine & Err.Description, ErrorMsgBoxStyle)
             CurrentPageTemplateFile = ""
             ReadTemplate = False
         End Try
@@ -286,10 +286,10 @@ Partial Friend Class RecordingSession
             SessionNote.SelectionStart = SessionNote.Text.Length
             SessionNote.ScrollToCaret()
             ' Inserts a placeholder that shows up in the RTF as the escape \'80. The next line
-            ' swaps that escape for the table markup. Replace acts on every \'80 in the document,
-            ' so the placeholder has to be the only one.
+            ' swaps that escape for the table markup. Only the last \'80 is the placeholder, since
+            ' it was put at the end of the text; a euro sign earlier in the note stays.
             SessionNote.SelectedText = Chr(&H80)
-            SessionNote.Rtf = Replace(SessionNote.Rtf, "\'80", textblock)
+            SessionNote.Rtf = New System.Text.RegularExpressions.Regex("\\'80", System.Text.RegularExpressions.RegexOptions.RightToLeft).Replace(SessionNote.Rtf, textblock, 1)
         End If
     End Sub
 #End Region 'Keyboard

@@ -90,9 +90,9 @@ Partial Friend Class RecordingSession
 			' evaluates both tests, which is harmless here.
 			If Not info.Exists Or Not fileInfo.Exists Then
 				Directory.CreateDirectory(UserPath)
-				' File.Copy without overwrite throws if AllDocs.zip is already in UserPath. The
-				' Catch then reports it and extraction is skipped.
-				File.Copy(ProgPath & "\AllDocs.zip", UserPath & "\AllDocs.zip")
+				' An AllDocs.zip already in UserPath is overwritten, so a missing LBConfig.txt is
+				' restored from it.
+				File.Copy(ProgPath & "\AllDocs.zip", UserPath & "\AllDocs.zip", True)
 				ExtractArchive(UserPath, UserPath & "\AllDocs.zip")
 				MsgBox("FYI: A new user profile was created in " & UserPath, InfoMsgBoxStyle, "FYI")
 			End If

@@ -92,7 +92,7 @@ Partial Friend Class RecordingSession
                                 Next oneff
 
                                 ' Warn if default font name is not specified or absent from list of fonts
-                                If DefaultFontName = String.Empty Or Not SysFontstr.Contains(DefaultFontName) Then
+                                If DefaultFontName = String.Empty Or Not (SysFontstr & "  -  ").Contains("  -  " & DefaultFontName & "  -  ") Then
                                     MsgBox("In LabBook configuration file: Font name """ & DefaultFontName & """ does not exist (using Arial). Fonts available are: " & System.Environment.NewLine & SysFontstr, WarningMsgBoxStyle)
                                     DefaultFontName = ("Arial")
                                 End If
@@ -476,7 +476,7 @@ End_ReadConfigFile:
                 '' first, the table of content
                 For PageN = 1 To NBRecords
                     ' The #P1..#PN targets must match the anchors written in the page loop below.
-                    astring = "<A HREF=#P" & PageN & ">" & SessionRecords(PageN).CreatedDate & "</A> : " & SessionRecords(PageN).Title & "<br>"
+                    astring = "<A HREF=#P" & PageN & ">" & SessionRecords(PageN).CreatedDate & "</A> : " & Net.WebUtility.HtmlEncode(SessionRecords(PageN).Title) & "<br>"
                     PrintLine(FL, astring)
                 Next PageN
                 PrintLine(FL, "<br>" & "<hr>")
@@ -487,7 +487,7 @@ End_ReadConfigFile:
 
                 For PageN = 1 To NBRecords
                     astring = "<A name=P" & PageN & "></A>" _
-                               & "<P><B> " & "Page: " & PageN & " -> " & SessionRecords(PageN).Title & " <br> " & "Created: " & SessionRecords(PageN).CreatedDate & "<br> " & "Last Modified: " _
+                               & "<P><B> " & "Page: " & PageN & " -> " & Net.WebUtility.HtmlEncode(SessionRecords(PageN).Title) & " <br> " & "Created: " & SessionRecords(PageN).CreatedDate & "<br> " & "Last Modified: " _
                                & SessionRecords(PageN).ModifiedDate & "</B></P>" & "<P>"
                     PrintLine(FL, astring)
 
@@ -498,7 +498,7 @@ End_ReadConfigFile:
                     ' the text is put in then
                     astring = SessionNote.Text
                     ' Line feeds become <br> so the page keeps its line breaks in HTML.
-                    PrintLine(FL, Replace(astring, vbLf, "<br>" & vbCrLf))
+                    PrintLine(FL, Replace(Net.WebUtility.HtmlEncode(astring), vbLf, "<br>" & vbCrLf))
 
                     ' go thru the links
                     If SessionRecords(PageN).NLINKS > 0 Then
@@ -509,7 +509,7 @@ End_ReadConfigFile:
                             Dim xx As Short = CShort(InStrRev(Replace(SessionRecords(PageN).Links(NTOC), "/", "\"), "\")) ' "/" is the separator of a path chosen in a dialog under Mono
                             Dim zz As String = SessionRecords(PageN).Links(NTOC).Substring(xx)
                             astring = "<a href=" & Quote & zz & Quote & ">" _
-                                      & SessionRecords(PageN).LinksCaptions(NTOC) & "</a><br>"
+                                      & Net.WebUtility.HtmlEncode(SessionRecords(PageN).LinksCaptions(NTOC)) & "</a><br>"
                             PrintLine(FL, astring)
                         Next NTOC
                     End If
@@ -544,6 +544,8 @@ End_ReadConfigFile:
         Exit Sub
 
 MErrorhandler:
+        FileClose(FL)
+        SessionNote.Rtf = rtfsave
         MsgBox("Error in Simple HTML file creation: " & Environment.NewLine & Err.Description, ErrorMsgBoxStyle)
 
     End Sub

@@ -29,6 +29,7 @@ Partial Class RecordingSession
             MsgBox("This option requires that the MS Word application be installed on your machine", InfoMsgBoxStyle)
             Exit Sub
         End If
+        regKey.Close()
 
         ' The target name comes from replacing ".txt", e.g. C:\lab\run.txt becomes
         ' C:\lab\run-full.html. A name without ".txt" does nothing and shows no message.
@@ -175,6 +176,7 @@ Err:
         End If
         Exit Sub
 Err:
+        FileClose(dirnum)
         SaveTimer.Enabled = True
         NoteBookTimer.Enabled = True
         ProgressBar.Visible = False
@@ -291,6 +293,7 @@ Err:
         Dim ZipPath As String, outstr As String
         Dim dirnum As Int32, K As Int32
         Dim php As String
+        Dim OutPack As Package = Nothing
         ' DateAndTime.Timer is the number of seconds since midnight. It makes the archive name
         ' differ between packs made at different times, e.g. run.txt becomes run_45296.52.zip.
         php = DateAndTime.Timer
@@ -308,9 +311,10 @@ Err:
             ZipPath = Replace(NoteBook_FileName, ".txt", "_" & php & ".zip")
             ' OpenOrCreate reuses an archive that already has this name. System.IO.Packaging also
             ' writes its own [Content_Types].xml entry into the zip.
-            Dim OutPack As Package = Package.Open(ZipPath, FileMode.OpenOrCreate, FileAccess.ReadWrite)
+            OutPack = Package.Open(ZipPath, FileMode.OpenOrCreate, FileAccess.ReadWrite)
 
             AddToArchive(OutPack, NoteBook_FileName, ErrLINKS)
+            If ErrLINKS.Count > 0 Then PageZipped.Add("") ' files off the pages have no page number
 
             Dim cnt As Int32
             If NBRecords > 0 Then
@@ -340,7 +344,7 @@ Err:
             If ErrLINKS.Count > 0 Then
                 outstr = "Zip File created in " & ZipPath & ", BUT the following links were not found:"
                 For K = 0 To ErrLINKS.Count - 1
-                    outstr = outstr & Environment.NewLine & ErrLINKS.Item(K) & " on page " & PageZipped.Item(K)
+                    outstr = outstr & Environment.NewLine & ErrLINKS.Item(K) & If(K < PageZipped.Count AndAlso PageZipped.Item(K) <> "", " on page " & PageZipped.Item(K), "")
                 Next K
                 MsgBox(outstr)
             Else
@@ -349,6 +353,7 @@ Err:
         End If
         Exit Sub
 Err:
+        If Not IsNothing(OutPack) Then OutPack.Close()
         MsgBox("An error occured while Zipping the LabBook at or near page " & dirnum & Environment.NewLine & Err().Description, ErrorMsgBoxStyle)
     End Sub
 

@@ -30,7 +30,7 @@ Partial Friend Class RecordingSession
 
         posTable = s.IndexOf("\fonttbl")
         If posTable = -1 Then
-            ReDim s2(1)
+            ReDim s2(0) ' no fonts of the page's own to add
             s2(0) = ""
             iTable = 0
         Else
@@ -85,7 +85,7 @@ JumpAhead:
  
     ''' <summary>
     ''' Strips the page's own colour table, adds colours not yet in coltabl, and renumbers the
-    ''' page's \cfN codes to match the shared table.
+    ''' page's \cfN, \highlightN and \cbN codes to match the shared table.
     ''' </summary>
     Private Function UpdateColTable(ByVal s As String) As String
 
@@ -113,13 +113,13 @@ JumpAhead:
                     ' The shared table is written after a leading empty entry ("{\colortbl ;"), so
                     ' coltabl(i) is colour number i+1 in the output. A page colour equal to
                     ' coltabl(0) becomes \cf1.
-                    s = s.Replace("\cf" & c, "\cf" & Chr(1) & i + 1)
+                    s = s.Replace("\cf" & c, "\cf" & Chr(1) & i + 1).Replace("\highlight" & c, "\highlight" & Chr(1) & i + 1).Replace("\cb" & c, "\cb" & Chr(1) & i + 1)
                     GoTo NextColor
                 End If
             Next
             ReDim Preserve coltabl(coltabl.Length)
             coltabl(coltabl.Length - 1) = colors(c)
-            s = s.Replace("\cf" & c, "\cf" & Chr(1) & coltabl.Length)
+            s = s.Replace("\cf" & c, "\cf" & Chr(1) & coltabl.Length).Replace("\highlight" & c, "\highlight" & Chr(1) & coltabl.Length).Replace("\cb" & c, "\cb" & Chr(1) & coltabl.Length)
 NextColor:
         Next
         NewS = s.Replace(Chr(1), "")
@@ -174,7 +174,7 @@ NextColor:
 
                 ' fisrt write the Page title and the creation date
 
-                s1 = "{ \qc\f0 " & DataMngmnt.SessionRecords(j).Title & " :  " & DataMngmnt.SessionRecords(j).CreatedDate
+                s1 = "{ \qc\f0 " & RtfText(DataMngmnt.SessionRecords(j).Title) & " :  " & DataMngmnt.SessionRecords(j).CreatedDate
                 s2 = s2 & s1 & " \par \par } " & Environment.NewLine
 
                 s1 = DataMngmnt.SessionRecords(j).Notes
@@ -198,7 +198,7 @@ NextColor:
                         FileName = filepath.Substring(PPos + 1)
                         ' Only the part after the last backslash is used as the link target.
                         ' Backslashes become "/" because "\" starts an RTF control word.
-                        s1 = ">> {\field{\*\fldinst{HYPERLINK " + Chr(34) + Replace(FileName, "\", "/") & Chr(34) + "}}{\fldrslt{\ul " & DataMngmnt.SessionRecords(j).LinksCaptions(iLks) & "}}} \par"
+                        s1 = ">> {\field{\*\fldinst{HYPERLINK " + Chr(34) + Replace(FileName, "\", "/") & Chr(34) + "}}{\fldrslt{\ul " & RtfText(DataMngmnt.SessionRecords(j).LinksCaptions(iLks)) & "}}} \par"
                         s2 = s2 & s1 & Environment.NewLine
                     Next
 
@@ -212,7 +212,8 @@ NextColor:
 
             ' The trailing "}" closes the "{\rtf1" group opened in the header.
             s2 += " \ul\fs32 Additional Notes:\par\par\ul0\fs24-}"
-
+        Else
+            s2 = "}" ' closes the "{\rtf1" group of the header
         End If        'Notes not Empty'
         ' The header is assembled only after every page is converted, because UpdateColTable and
         ' UpdateFntTable keep adding entries to coltabl and fnttabl during the page loop.
@@ -266,7 +267,7 @@ NextColor:
 
         ' first write the Page title and the creation date
 
-        s1 = "{ \qc\f0 " & DataMngmnt.SessionRecords(i).Title & " :  " & DataMngmnt.SessionRecords(i).CreatedDate
+        s1 = "{ \qc\f0 " & RtfText(DataMngmnt.SessionRecords(i).Title) & " :  " & DataMngmnt.SessionRecords(i).CreatedDate
         s = s1 & " \par \par } " & Environment.NewLine
 
         fs.Write(IB(s), 0, IB(s).Length)
@@ -291,7 +292,7 @@ NextColor:
                 filepath = DataMngmnt.GetFileLocation(DataMngmnt.SessionRecords(i).Links(iLks), False)
                 PPos = filepath.Replace("/", "\").LastIndexOf("\") ' "/" is the separator of a path chosen in a dialog under Mono
                 FileName = filepath.Substring(PPos + 1)
-                s1 = ">> {\field{\*\fldinst{HYPERLINK " + Chr(34) + Replace(FileName, "\", "/") & Chr(34) + "}}{\fldrslt{\ul " & DataMngmnt.SessionRecords(i).LinksCaptions(iLks) & "}}} \par"
+                s1 = ">> {\field{\*\fldinst{HYPERLINK " + Chr(34) + Replace(FileName, "\", "/") & Chr(34) + "}}{\fldrslt{\ul " & RtfText(DataMngmnt.SessionRecords(i).LinksCaptions(iLks)) & "}}} \par"
                 fs.Write(IB(s1 & Environment.NewLine), 0, IB(s1 & Environment.NewLine).Length)
 
                 ' InStr returns 0 when the text is absent, so the sum is positive if any of the
@@ -316,8 +317,9 @@ NextColor:
                     ImageData = BitConverter.ToString(MyImagebyteArray, 0).Replace("-", String.Empty)
 
                     ImageRTFCode = "{\pict\pngblip\picw" + myImage.Width.ToString & "\pich" & myImage.Height.ToString & "\picwgoal" & ImageWidthGoal.ToString &
-                            "\pichgoal" & ImageHeightGoal.ToString & "\bin " & ImageData & "}"
+                            "\pichgoal" & ImageHeightGoal.ToString & " " & ImageData & "}"
                     msImage.Dispose()
+                    myImage.Dispose()
                     s1 = ImageRTFCode + "\par \par" + Environment.NewLine
                     fs.Write(IB(s1), 0, IB(s1).Length)
                 End If
@@ -333,12 +335,12 @@ NextColor:
     End Function
 
     ''' <summary>
-    ''' One byte per character from Asc. A character whose Asc value lies outside 0 to 255 makes
-    ''' CByte throw an OverflowException.
+    ''' One byte per character. A character past one byte is written as the RTF escape \uN?, e.g.
+    ''' "\u937?" for an omega.
     ''' </summary>
     Function IB(ByVal s As String) As Byte()
-        Dim sb As String = s
-        Dim B() As Byte = sb.Select(Function(ch) CByte(Asc(ch))).ToArray
+        Dim sb As String = String.Concat(s.Select(Function(ch) If(AscW(ch) > 255, "\u" & (AscW(ch) - If(AscW(ch) > 32767, 65536, 0)) & "?", CStr(ch))))
+        Dim B() As Byte = sb.Select(Function(ch) CByte(AscW(ch))).ToArray
         Return B
     End Function
 
@@ -356,8 +358,8 @@ NextColor:
 
 
         Using fs = New FileStream(fileName, FileMode.Open)
-            bytes1 = insertString.Select(Function(ch) CByte(Asc(ch))).ToArray
-            bytes2 = insertString.Select(Function(ch) CByte(0)).ToArray
+            bytes1 = IB(insertString)
+            bytes2 = bytes1.Select(Function(ch) CByte(0)).ToArray
 
             insertLength = bytes1.Length
 

@@ -55,7 +55,9 @@ Partial Friend Class RecordingSession
                 FileOpen(fnum, Fname, OpenMode.Input)
                 'Check the Header
                 Input(fnum, buf)
-                If (buf.Length >= 3) Then
+                ' A first field of three or more characters that is not "Ver...", such as an
+                ' old-format count of 100, goes on to the numeric test.
+                If (buf.Length >= 3 AndAlso buf.Substring(0, 3) = "Ver") Then
                     ' Versioned files start with "Ver" followed by the version, e.g. "Ver1.2"
                     ' gives "1.2". These files store title and notes as separate fields (olddta =
                     ' True).
@@ -188,6 +190,8 @@ Read_Data:
                                 pos = InStr(tmp, Chr(10))
                                 ' Six spaces are appended so the five-character test below cannot
                                 ' run past the end. An empty first line becomes "      ".
+                                ' A note of one line, with no line feed, is all title.
+                                If pos = 0 Then pos = Len(tmp) + 1
                                 Tit = Replace(Strings.Left(tmp, pos - 1).Trim, Chr(9), "") & "      "
                                 If (Tit Is Nothing) Then
                                     Tit = " "
@@ -197,7 +201,7 @@ Read_Data:
                                 ' Plain text is wrapped in a minimal RTF document, with "\par"
                                 ' placed before each line feed. For example, "a" LF "b" becomes
                                 ' "a\par" LF "b" inside the braces.
-                                If (tmp.Substring(0, 5) <> "{\rtf") Then 'If tmp is not RTF... convert it!... Assuming it is ascii...
+                                If (Not tmp.StartsWith("{\rtf")) Then 'If tmp is not RTF... convert it!... Assuming it is ascii...
                                     tmp = "{\rtf1\ansi\ansicpg1252\deff0\deflang1033{\fonttbl{\f0\fnil Arial;}{\f1\fnil\fcharset0 Arial;}} " _
                                             & "{\colortbl ;\red0\green0\blue0;} " _
                                             & "\viewkind4\uc1\pard\cf1\f0\fs24\par " _
@@ -397,6 +401,7 @@ Problem_Saving_Notebook_SaveAs:
         Exit Sub
 
 Problem_AutoSaving_Notebook:
+        FileClose(j)
 
         MsgBox("An error occured while auto-saving the LabBook at or near page " & i &
                Environment.NewLine &
@@ -491,6 +496,7 @@ Problem_Changing_SConfig:
             Dim g As Graphics = Graphics.FromImage(myBitmap)
             g.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
             g.DrawImage(clip_im, 0, 0, maxw, myBitmap.Height)
+            g.Dispose()
 
             ' The clipboard is used as the transfer channel: first the scaled image, then the
             ' caption text. The original image is put back at the end.

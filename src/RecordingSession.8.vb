@@ -105,11 +105,12 @@ Partial Class RecordingSession
         ' TbxB stays 0.
         FormInput.Size = New System.Drawing.Size(K, LblTCLT + TbxB * 2)
         FormInput.Show()
-
+        gx.Dispose()
 
         Exit Sub
 
 BldErr:
+        If Not IsNothing(gx) Then gx.Dispose()
         MsgBox("Error in building the form at or near Form Field: " & i, ErrorMsgBoxStyle)
         ' Clears Form_FileName after a failed build.
         Form_FileName = ""

@@ -413,7 +413,7 @@ ErrorHandler:
 		
 		Dim CurIt As Integer
 		CurIt = e.ClickedItem.Tag
-		If CurIt > 0 & CurIt < NoteContextMenu.Items.Count Then
+		If CurIt > 0 And CurIt <= NoteContextMenu.Items.Count Then
 			CommitNote()
 			CurrRecordDisplayed = CShort(CurIt)
 			DisplayRecord(CurIt)
@@ -486,13 +486,17 @@ Err1:
 	End Sub
 	
 	Private Sub TextSizeUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextSizeUp.Click
-		' Steps of 2 points. No step is taken once the size reaches 36 or more.
+		' Steps of 2 points. No step is taken once the size reaches 36 or more, nor while the
+		' selection spans several fonts (SelectionFont is Nothing).
+		If IsNothing(SessionNote.SelectionFont) Then Exit Sub
 		If SessionNote.SelectionFont.SizeInPoints < 36 Then SessionNote.SelectionFont = New Font(SessionNote.SelectionFont.OriginalFontName, SessionNote.SelectionFont.SizeInPoints + 2, SessionNote.SelectionFont.Style)
 		FontSizeLbl.Text = CStr(SessionNote.SelectionFont.SizeInPoints)
 	End Sub
 	
 	Private Sub TextSizeMinus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextSizeMinus.Click
-		' Steps of 2 points. No step is taken once the size is 3 or less.
+		' Steps of 2 points. No step is taken once the size is 3 or less, nor while the selection
+		' spans several fonts.
+		If IsNothing(SessionNote.SelectionFont) Then Exit Sub
 		If SessionNote.SelectionFont.SizeInPoints > 3 Then SessionNote.SelectionFont = New Font(SessionNote.SelectionFont.OriginalFontName, SessionNote.SelectionFont.SizeInPoints - 2, SessionNote.SelectionFont.Style)
 		FontSizeLbl.Text = CStr(SessionNote.SelectionFont.SizeInPoints)
 	End Sub
@@ -599,6 +603,7 @@ Err1:
 		Dim length As String
 		Dim lines As Integer
 		Dim lines2 As Integer
+		Dim found As Boolean
 		
 		On Error GoTo ErrHand
 		
@@ -618,7 +623,7 @@ Err1:
 				
 				' ReDim line spacing
 				If lines > 0 Then
-					
+					found = True
 					lines2 = SessionNote.SelectionFont.SizeInPoints * 20 * spacing
 					
 					' Only the first occurrence of the old number in the remainder is replaced, so
@@ -638,10 +643,9 @@ Err1:
 			
 		Loop 
 		
-		' When no \sl was found, InStr has left start at 0. Spacing then comes from the control's
-		' base font rather than the selection, and \slmult1 makes the value act as a multiple of
-		' single spacing.
-		If start <= 1 Then
+		' When no \sl was found, spacing comes from the control's base font rather than the
+		' selection, and \slmult1 makes the value act as a multiple of single spacing.
+		If Not found Then
 			
 			lines2 = SessionNote.Font.SizeInPoints * 20 * spacing
 			

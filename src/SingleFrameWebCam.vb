@@ -10,8 +10,7 @@ Public Class SingleFrameWebCam
         SBar.Text = "Taken at " + TimeNow + " , On: " + DateString
 
         'resize the image
-        Dim b As New Bitmap(picImage.Width, picImage.Height)
-        b = picImage.Image
+        Dim b As Bitmap = picImage.Image
         Dim bmOut As Bitmap = New Bitmap(picImage.Width, picImage.Height)
         bmOut.SetResolution(b.HorizontalResolution, b.VerticalResolution)
         Dim g As Graphics = Graphics.FromImage(bmOut)
@@ -42,7 +41,6 @@ Public Class SingleFrameWebCam
         Dim bigpic As Bitmap
         If VratioWin <> 1.0 Or HratioWin <> 1.0 Then
 
-            bigpic = New Bitmap(picImage.Width, picImage.Height)
             bigpic = picImage.Image
 
             'the following resizes all the items on the form!
@@ -121,7 +119,7 @@ Public Class SingleFrameWebCam
             SessionRecords(CurrRecordDisplayed).LinksCaptions(linkID + 1) = WebImCaption.Text
             RecordingSession.NbLinksLbl.Text = linkID + 1
 
-            linkname = vbCrLf + "WebCam Link- " + TimeNow + " -> " + WebImCaption.Text
+            linkname = vbCrLf + "WebCam Link- " + TimeNow + " -> " + RtfText(WebImCaption.Text)
             ' Cuts the last three characters of the RTF and closes it again with \par}, so the
             ' link line lands inside the document's outer braces.
             RecordingSession.SessionNote.Rtf = RecordingSession.SessionNote.Rtf.Substring(0, RecordingSession.SessionNote.Rtf.Length - 3) + linkname + "\par}"

@@ -39,7 +39,7 @@ Public Class SoundPlayerInteractionWindow
         End If
 
     End Sub
-    Declare Sub Sleep Lib "kernel32" Alias "Sleep" (ByVal dwMilliseconds As Long)
+    Declare Sub Sleep Lib "kernel32" Alias "Sleep" (ByVal dwMilliseconds As Integer)
 
     ''' <summary>
     ''' The first row must be exactly "SndPIni 1.0". Lines starting with # are skipped. Any error

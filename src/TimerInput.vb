@@ -85,7 +85,7 @@ Public Class TimerInput
                         action = ""
                     End If
                 End If
-                msg = msg & action & ", "
+                If action <> "" Then msg = msg & action & ", "
             Next
 
             If CheckSound.Checked Then msg += "Beep, "

@@ -28,7 +28,7 @@ Public Class TrackerInteractionWindow
     Private Const MINCHECK = 3              ' *** in minutes. Any other unit for the minimum time interval must be declared in Ms.
     Private Const MAXCHECK = 60             ' *** in minutes. Any other unit for the maximum time interval must be declared in Ms
     ' ####################  WINDOWS API CALL  ######################
-    Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
+    Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Integer)
     '#########################################################
 
     Private g As Graphics
@@ -142,7 +142,7 @@ Public Class TrackerInteractionWindow
                     For Each ctrl In Cntrl.Controls
                         ctrl.Location = New Point(ctrl.Location.X * FactorWidth, ctrl.Location.Y * FactorHeight)
                         ctrl.Size = New Size(ctrl.Size.Width * FactorWidth, ctrl.Size.Height * FactorHeight)
-                        ctrl.Font = New Font(Cntrl.Font.OriginalFontName, CSng(Math.Min(FactorHeight, FactorWidth) * Cntrl.Font.SizeInPoints), Cntrl.Font.Style)
+                        ctrl.Font = New Font(CStr(ctrl.Font.OriginalFontName), CSng(Math.Min(FactorHeight, FactorWidth) * ctrl.Font.SizeInPoints), CType(ctrl.Font.Style, FontStyle))
                     Next
                 End If
             Next
@@ -497,6 +497,7 @@ Defaults:
         Exit Sub
 TimerError:
         DoTrackerWarning = False
+        TrackConnectionCheckTimer.Enabled = False
         MsgBox("An Error occured while performing the Automatic Tracker Checking. Disabling the autocheck." & Environment.NewLine & Err.Description, ErrorMsgBoxStyle)
     End Sub
 

@@ -333,6 +333,9 @@ ErrorHandler:
                 DownDir = 1
             End If
 
+            ' The data is already cleared, so a cancelled save must not leave the previous file
+            ' as the one that autosave writes.
+            ElecTurningFileName = ""
             Call SaveAS_File()
 
             If ElecTurningFileName = "" Then
@@ -460,7 +463,8 @@ ErrorHandler:
             ReDim Preserve TTBtn(TotTetrodes)
 
             For j = 0 To (TotTetrodes - 1)
-                TTBtn(j) = New Button
+                ' The buttons already on the form are kept, so they show the new names.
+                If IsNothing(TTBtn(j)) Then TTBtn(j) = New Button
                 TTBtn(j).Text = TTNames(j + 1)
             Next j
 
@@ -502,6 +506,7 @@ ErrorHandler:
             DPerTurn = 317
             DownDir = 1
             Call Convert1()
+            FileString = FileString & "_to_be_renamed" ' the converted data never overwrites the old file
         End If
 
         FileClose(fnum)
@@ -829,7 +834,7 @@ noHist:
         TTNum = Val(txtTetNum.Text)
 
         value = 0
-        If txtNewTurns.Text <> vbNullString Then value = txtNewTurns.Text
+        If txtNewTurns.Text <> vbNullString Then value = Val(txtNewTurns.Text)
 
         'For the depth: Updated automatically
         txtNewDepth.Text = DPerTurn * value / 8

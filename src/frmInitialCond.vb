@@ -26,12 +26,12 @@ Friend Class frmInitialCond
 	End Sub
 	
 	Private Sub cmdOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOK.Click
-		If txtInitDirect.SelectedItem <> "" Then
+		Dim store As Boolean = txtInitDirect.SelectedItem <> ""
+        ' Closing runs Form_Closed, which sets the date and name, so the event is stored after it.
+        Me.Close()
+		If store Then
 			TurnInputData.cmdStoreEvent_Click(eventSender, eventArgs)
 		End If
-        ' Closing runs Form_Closed, which sets the date and name only after the event was stored
-        ' above.
-        Me.Close()
 	End Sub
 	
 	Private Sub Form_load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Load
@@ -41,8 +41,8 @@ Friend Class frmInitialCond
     End Sub
 	
     ''' <summary>
-    ''' Keeps TurnInputData current, because cmdOK stores the event before Form_Closed copies these
-    ''' values.
+    ''' Keeps TurnInputData current while the window is open; Form_Closed copies these values again
+    ''' before cmdOK stores the event.
     ''' </summary>
     Public Sub txtInitDirect_Changed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtInitDirect.SelectedValueChanged
         TurnInputData.txtNewDirection.Text = UCase(txtInitDirect.SelectedItem)

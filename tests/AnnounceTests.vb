@@ -29,6 +29,19 @@ Public Class AnnounceTests
         IO.File.SetLastWriteTime(file, Now.AddMinutes(1))
         Ui.Run(Sub() main.Show_Announce(file))
         Assert.True(Ui.Run(shown))
+        ' Two announcements acknowledged in one session are both remembered.
+        Dim other As String = IO.Path.Combine(Ui.Profile, "Seminar.txt")
+        IO.File.WriteAllText(other, "Seminar at four")
+        Ui.Run(Sub()
+                   Global.LabBook.My.MyProject.Forms.Announce.AckButton.PerformClick()
+                   DataMngmnt.Announce_FileName = other
+                   main.Show_Announce(other)
+                   Global.LabBook.My.MyProject.Forms.Announce.AckButton.PerformClick()
+                   DataMngmnt.Announce_FileName = file
+                   main.Show_Announce(file)
+                   main.Show_Announce(other)
+               End Sub)
+        Assert.False(Ui.Run(shown))
         Ui.Run(Sub()
                    Global.LabBook.My.MyProject.Forms.Announce.Close()
                    DataMngmnt.DoAnnouncements = False
@@ -66,11 +79,20 @@ Public Class TurningSessionTests
                        Dim init As frmInitialCond = Global.LabBook.My.MyProject.Forms.frmInitialCond
                        init.txtInitDirect.SelectedItem = "N"
                        init.Inidepth.Text = CStr(100 * (index + 1))
+                       init.TTName.Text = "Lead" & index
                        init.cmdOK.PerformClick()
+                       ' The event stored by OK is saved with the name just given.
+                       Assert.Contains(" , Lead" & index & " , ", IO.File.ReadAllLines(file)(0))
                        turn.txtNewTurns.Text = "8"
                        turn.cmdStoreEvent.PerformClick()
                    End Sub)
         Next
+        ' A turn count being typed as a negative number is 0 turns until its digits come.
+        Ui.Run(Sub()
+                   turn.txtNewTurns.Text = "-"
+                   Assert.Equal("0", turn.txtNewDepth.Text)
+                   turn.txtNewTurns.Text = ""
+               End Sub)
         Assert.Equal(2S, ArrayAsText.Get_LastEvent_Num(2))
         Assert.Equal(500S, DataMngmnt.arrData(2, 2).TotDepth)
         Assert.Matches("(?m)^2\*\t2\t.*\t8\tN\t500\t", IO.File.ReadAllText(file))
@@ -93,6 +115,49 @@ Public Class TurningSessionTests
                    hist.Close()
                    turn.Close()
                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AnotherFileRenamesTheButtonsACancelledNewKeepsItAndAnOldFileIsConvertedToANewName()
+        Dim main As RecordingSession = Ui.Main()
+        Dim first As String = IO.Path.Combine(Ui.Profile, "first-turning.txt")
+        Dim second As String = IO.Path.Combine(Ui.Profile, "second-turning.txt")
+        For Each answer As String In {"2", "300", "1"}
+            Ui.AnswerInput(answer)
+        Next
+        Ui.FileAnswers.Enqueue(first)
+        Dim turn As TurnInputData = Ui.Run(Function()
+                                               main.CreateNewTurningFileToolStripMenuItem.PerformClick()
+                                               Return Global.LabBook.My.MyProject.Forms.TurnInputData
+                                           End Function)
+        IO.File.WriteAllText(second, IO.File.ReadAllText(first).Replace(" , TT1 , TT2 , ", " , Left , Right , "))
+        Ui.FileAnswers.Enqueue(second)
+        Ui.Run(Sub() turn.mnuFileOpen.PerformClick())
+        Ui.Run(Sub()
+                   Assert.Equal("Left", DataMngmnt.TTBtn(0).Text)
+                   Assert.Same(turn.frTabs, DataMngmnt.TTBtn(0).Parent)
+               End Sub)
+        ' New, then cancelling its file name, leaves the open file as it was.
+        Dim kept As String = IO.File.ReadAllText(second)
+        For Each answer As String In {"2", "300", "1"}
+            Ui.AnswerInput(answer)
+        Next
+        Ui.Run(Sub() turn.mnuFileNew.PerformClick())
+        Assert.Equal(kept, IO.File.ReadAllText(second))
+        ' A file of the older tab-separated format is converted into a new file, not over itself.
+        Dim old As String = IO.Path.Combine(Ui.Profile, "old-turning.txt")
+        Dim titles As String = "TT#" & vbTab & "Event#" & vbTab & "Date/Time" & vbTab & vbTab & vbTab & "Turns" & vbTab & "Dir" & vbTab & "Depth" & vbTab & "cell#" & vbTab & "Unused" & vbTab & "Notes"
+        IO.File.WriteAllText(old, titles & vbCrLf & "1" & vbTab & "0" & vbCrLf & "2" & vbTab & "0" & vbCrLf)
+        Ui.FileAnswers.Enqueue(old)
+        Ui.Run(Sub()
+                   turn.mnuFileOpen.PerformClick()
+                   turn.Auto_Save_MainFile()
+               End Sub)
+        Assert.Equal(old & "_to_be_renamed", DataMngmnt.ElecTurningFileName)
+        Assert.StartsWith(titles, IO.File.ReadAllText(old))
+        Assert.True(IO.File.Exists(old & "_to_be_renamed"))
+        Ui.Run(Sub() turn.Close())
+        Assert.DoesNotContain("Unhandled", Ui.TakeMessages())
     End Sub
 
     <Fact>

@@ -69,6 +69,16 @@ Public Class CheetahTests
         Assert.Equal("0 80 100 100 100", reply)
         client.SendCommand("-GetInputRange TT2", reply)
         Assert.Equal("0 500 400 500 500", reply)
+        ' Adjust steps the ranges from the averaged peaks of every 20 spikes, and the server takes them.
+        Ui.Run(Sub() center.Adjustbox.Checked = True)
+        Ui.Pump(2600)
+        Dim ranges As String = Ui.Run(Function()
+                                          center.Adjustbox.Checked = False
+                                          Return String.Join(" ", New Decimal() {center.InpRange1.Value, center.InpRange2.Value, center.InpRange3.Value, center.InpRange4.Value})
+                                      End Function)
+        client.SendCommand("-GetInputRange TT2", reply)
+        Assert.NotEqual("500 400 500 500", ranges)
+        Assert.Equal("0 " & ranges, reply)
         Ui.Run(Sub()
                    center.ClearWG.PerformClick()
                    center.cmbCheetahObjects.SelectedItem = "CSC1"
@@ -113,6 +123,49 @@ Public Class CheetahTests
                    window.ReloadInitializationFileToolStripMenuItem.PerformClick()
                End Sub)
         Assert.Contains("CheetahInteraction.ini was reloaded", Ui.TakeMessages())
+        ' An ini file with no Enable line leaves the window open.
+        Dim ini As String = IO.Path.Combine(Ui.Profile, "CheetahInteraction.ini")
+        Dim shipped As String = IO.File.ReadAllText(ini)
+        IO.File.WriteAllText(ini, Text.RegularExpressions.Regex.Replace(shipped, "(?m)^Enable,.*\n", ""))
+        Try
+            Ui.Run(Sub()
+                       window.Close()
+                       Global.LabBook.My.MyProject.Forms.CheetahInteractionWindow.Show()
+                       Assert.True(Global.LabBook.My.MyProject.Forms.CheetahInteractionWindow.Visible)
+                   End Sub)
+        Finally
+            IO.File.WriteAllText(ini, shipped)
+        End Try
+        client.SendCommand("-StopAcquisition", reply)
+    End Sub
+
+    <Fact>
+    Public Sub SequencerRunsAMixedSequenceAndRefusesARecordWithoutItsColumns()
+        Dim main As RecordingSession = Ui.Main()
+        Dim client = Connect().mNetComClient
+        Dim reply As String = ""
+        client.SendCommand("-StopAcquisition", reply)
+        Dim file As String = IO.Path.Combine(Ui.Profile, "sequence.txt")
+        IO.File.WriteAllText(file, "Seq1.1,1,Mixed" & vbLf & "C,50,-StartAcquisition,Seq start" & vbLf & "100,-GetDASState," & vbLf)
+        Ui.FileAnswers.Enqueue(file)
+        Dim seq As LBSequencer = Ui.Run(Function()
+                                            ' Its menu item is disabled in the designer, so the window is opened as that item opens it.
+                                            Dim s As LBSequencer = Global.LabBook.My.MyProject.Forms.LBSequencer
+                                            s.Show()
+                                            s.LoadSeq.PerformClick()
+                                            s.StartSeq.PerformClick()
+                                            Return s
+                                        End Function)
+        Ui.Pump(1000)
+        Assert.Contains("** Sequence has ended **", Ui.TakeMessages())
+        Assert.Contains("Seq start", client.PostedEvents)
+        Assert.Contains("-GetDASState ...: 0 Acquiring", Ui.Run(Function() seq.CResponses.Text))
+        ' With a type column, three fields leave the record without its event column.
+        IO.File.WriteAllText(file, "Seq1.1,1,Mixed" & vbLf & "C,100,-GetDASState" & vbLf)
+        Ui.FileAnswers.Enqueue(file)
+        Ui.Run(Sub() seq.LoadSeq.PerformClick())
+        Assert.Contains("Error in opening or reading the sequence file", Ui.TakeMessages())
+        Ui.Run(Sub() seq.Close())
         client.SendCommand("-StopAcquisition", reply)
     End Sub
 

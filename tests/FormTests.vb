@@ -63,6 +63,19 @@ Public Class FormTests
                End Sub)
         Assert.DoesNotContain("Unhandled", Ui.TakeMessages())
         Assert.EndsWith("seeds" & vbTab, IO.File.ReadAllLines(IO.Path.Combine(Ui.Profile, "Data_feeding.txt")).Last())
+        ' Closing with nothing saved and answering No keeps the form and its workbook open.
+        Ui.MessageAnswers.Enqueue(DialogResult.No)
+        Ui.Run(Sub()
+                   main.LastFormMenuItem.PerformClick()
+                   Dim f As FormInput = Global.LabBook.My.MyProject.Forms.FormInput
+                   f.ExcelSave.Checked = True
+                   f.Close()
+                   Assert.True(f.Visible)
+                   Assert.True(DataMngmnt.ExcelOn)
+                   Ui.MessageAnswers.Enqueue(DialogResult.Yes)
+                   f.Close()
+               End Sub)
+        Assert.False(DataMngmnt.ExcelOn)
     End Sub
 
     <Fact>
@@ -95,5 +108,16 @@ Public Class FormTests
         Assert.DoesNotContain("Unhandled", Ui.TakeMessages())
         Assert.EndsWith("Mouse:", IO.File.ReadAllText(second & ".txt"))
         Assert.Equal(first & ".txt", opened)
+        ' An empty template file is reported and dropped from the menu.
+        Dim empty As String = IO.Path.Combine(Ui.Profile, "empty.txt")
+        IO.File.WriteAllText(empty, "")
+        Dim items As Func(Of String) = Function() String.Join("|", main.PageTemplateToolStripMenuItem.DropDownItems.Cast(Of ToolStripItem).Select(Function(m) m.Text))
+        Ui.Run(Sub()
+                   main.TmplList0.Add(empty)
+                   main.PageTemplateToolStripMenuItem.DropDownItems.Cast(Of ToolStripItem).First(Function(m) m.Text.EndsWith("empty.txt")).PerformClick()
+                   main.NoTemplateToolStripMenuItem.PerformClick()
+               End Sub)
+        Assert.Contains("Error Reading template file:", Ui.TakeMessages())
+        Assert.DoesNotContain("empty.txt", Ui.Run(items))
     End Sub
 End Class

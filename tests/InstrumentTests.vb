@@ -87,6 +87,18 @@ Public Class TrackerInteractionTests
             Ui.Run(Sub() main.DisconnectFromTrackerToolStripMenuItem.PerformClick())
             Assert.False(DataMngmnt.TrackerOn)
         Next
+        ' An image server that is already connected elsewhere refuses, and a tracker then gets its window.
+        Dim imageServer As Object = DataMngmnt.TrackVi
+        imageServer.SetControlValue("Connected?", 1)
+        Ui.Run(Sub() main.ImageServerToolStripMenuItem.PerformClick())
+        imageServer.SetControlValue("Connected?", 0)
+        Assert.Contains("already connected to Cheetah", Ui.TakeMessages())
+        Assert.False(DataMngmnt.ImageServerOn)
+        Ui.Run(Sub()
+                   main.TrackerAloneToolStripMenuItem.PerformClick()
+                   Assert.True(Global.LabBook.My.MyProject.Forms.TrackerInteractionWindow.Visible)
+                   main.DisconnectFromTrackerToolStripMenuItem.PerformClick()
+               End Sub)
     End Sub
 End Class
 

@@ -54,6 +54,31 @@ Public Class NotebookTests
     End Sub
 
     <Fact>
+    Public Sub OldFormatNotebookOfManyOneLinePagesOpensAndANameDifferingInCaseTakesItsRecentEntry()
+        Dim main As RecordingSession = Ui.Main()
+        Dim path As String = IO.Path.Combine(Ui.Profile, "old.txt")
+        Dim lines As New List(Of String) From {"120"}
+        For page As Integer = 1 To 120
+            lines.Add(page & ",#2026-01-02 10:00:00#,#2026-01-02 10:00:00#,""" & If(page = 1, "ab", "Page " & page & " notes") & """,0")
+        Next
+        IO.File.WriteAllLines(path, lines)
+        IO.File.Copy(path, IO.Path.Combine(Ui.Profile, "OLD.txt"), True)
+        Ui.TakeMessages()
+        For Each name As String In {"old.txt", "OLD.txt"}
+            Ui.Run(Sub() main.Open_GivenNotebook(IO.Path.Combine(Ui.Profile, name)))
+            Assert.DoesNotContain("rror", Ui.TakeMessages())
+            Assert.Equal(120, DataMngmnt.NBRecords)
+            Assert.Equal("ab", DataMngmnt.SessionRecords(1).Title.Trim())
+            Assert.Equal("Page 120 notes", DataMngmnt.SessionRecords(120).Title.Trim())
+            Assert.Contains("Page 2 notes", DataMngmnt.SessionRecords(2).Notes)
+            IO.File.Delete(IO.Path.Combine(Ui.Profile, name & ".Lock"))
+        Next
+        Dim recent As String() = Ui.Run(Function() main.mnuRecent.DropDownItems.Cast(Of ToolStripItem).Select(Function(m) m.Text).ToArray())
+        Assert.EndsWith("/OLD.txt", recent.First(Function(m) m.StartsWith("&1 ")))
+        Assert.DoesNotContain(recent, Function(m) m.EndsWith("/old.txt"))
+    End Sub
+
+    <Fact>
     Public Sub LinkedFileMovedWithItsNotebookIsFoundInTheNotebookFolder()
         Dim folder As String = IO.Path.Combine(Ui.Profile, "moved")
         IO.Directory.CreateDirectory(folder)
@@ -155,6 +180,16 @@ Public Class ExportTests
     Public Sub ExportsToRtfHtmlAndRawText()
         Dim main As RecordingSession = Ui.Main()
         Dim path As String = MakeNotebook(main, "export")
+        ' A title with RTF's own characters and characters past one byte, a highlighted word, and
+        ' a third page with no notes at all.
+        Ui.Run(Sub()
+                   DataMngmnt.SessionRecords(1).Title = "Données {µ} \ Ω"
+                   DataMngmnt.SessionRecords(2).Notes = DataMngmnt.SessionRecords(2).Notes.Replace("Bold words 2", "Bold words 2 {\colortbl ;\red255\green0\blue0;\red255\green255\blue0;}\cf1\highlight2 Marked\cf0\highlight0")
+                   DataMngmnt.NBRecords = 3
+                   DataMngmnt.SessionRecords(3).Title = "Empty"
+                   DataMngmnt.SessionRecords(3).Notes = ""
+                   DataMngmnt.SessionRecords(3).NLINKS = 0
+               End Sub)
         ' Full HTML export needs Word registered: the key is made for this test alone where it is missing.
         Dim hadWord As Boolean = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("word.application") IsNot Nothing
         If Not hadWord Then Microsoft.Win32.Registry.ClassesRoot.CreateSubKey("word.application").Close()
@@ -175,6 +210,10 @@ Public Class ExportTests
         Assert.Matches("Title 2[\s\S]*\\b[\s\S]*Bold words 2", rtf)
         Assert.Equal(rtf.Count(Function(c) c = "{"c), rtf.Count(Function(c) c = "}"c))
         Assert.Contains("HYPERLINK ""export-data.csv""", rtf)
+        Assert.Contains("Donn" & ChrW(233) & "es \{" & ChrW(181) & "\} \\ \u937? :", IO.File.ReadAllText(path.Replace(".txt", ".rtf"), Text.Encoding.GetEncoding(28591)))
+        Dim colours As String() = Text.RegularExpressions.Regex.Match(rtf, "\{\\colortbl ;([^}]*)}").Groups(1).Value.Split(";"c)
+        Assert.Matches("\\highlight" & (Array.IndexOf(colours, "\red255\green255\blue0") + 1) & " Marked", rtf)
+        Assert.Contains("Empty :", rtf)
         Dim simple As String = IO.File.ReadAllText(path.Replace(".txt", "-simple.html"))
         Assert.Contains("<A HREF=#P2>", simple)
         Assert.Contains("Bold words 1", simple)
@@ -182,15 +221,24 @@ Public Class ExportTests
         Dim full As String = IO.File.ReadAllText(path.Replace(".txt", "-full.html"))
         Assert.Matches("<b>[^<]*Bold words 2", full)
         Dim raw As String = IO.File.ReadAllText(path.Replace(".txt", "-RawTxt.txt"))
-        Assert.Matches("Title 1[\s\S]*Plain line 1[\s\S]*Title 2[\s\S]*Bold words 2", raw)
+        Assert.Matches("Données \{µ} \\ Ω[\s\S]*Plain line 1[\s\S]*Title 2[\s\S]*Bold words 2", raw)
     End Sub
 
     <Fact>
     Public Sub PackHoldsTheNotebookItsLinksAndConfigFiles()
         Dim main As RecordingSession = Ui.Main()
         Dim path As String = MakeNotebook(main, "pack")
-        Ui.Run(Sub() main.PackTheLabBookToolStripMenuItem.PerformClick())
+        ' A missing announcement file is named as not found, with no page.
+        Dim announce As String = DataMngmnt.Announce_FileName
+        DataMngmnt.Announce_FileName = IO.Path.Combine(Ui.Profile, "gone.txt")
+        Try
+            Ui.Run(Sub() main.PackTheLabBookToolStripMenuItem.PerformClick())
+        Finally
+            DataMngmnt.Announce_FileName = announce
+        End Try
         Dim messages As String = Ui.TakeMessages()
+        Assert.Contains("BUT the following links were not found:" & Environment.NewLine & IO.Path.Combine(Ui.Profile, "gone.txt"), messages)
+        Assert.DoesNotContain("rror", messages)
         Dim zip As String = IO.Directory.GetFiles(Ui.Profile, "pack_*.zip").Single()
         Using archive = IO.Compression.ZipFile.OpenRead(zip)
             Dim names As String() = archive.Entries.Select(Function(e) e.Name).ToArray()
@@ -263,11 +311,34 @@ Public Class FindAndReplaceTests
         Assert.Contains("Found 3 occurrence(s)", Ui.TakeMessages())
         Assert.StartsWith("cow dog cow bird cow", Ui.Run(Function() main.SessionNote.Text))
         Assert.Contains("cow dog cow bird cow", DataMngmnt.SessionRecords(1).Notes)
+        ' Replace goes on after the text it put in, even when that holds the search text.
+        Ui.Run(Sub()
+                   main.SessionNote.Text = "cow dog cow"
+                   find.WholeWord.Checked = False
+                   find.FindBox.Text = "cow"
+                   find.ReplaceBox.Text = "big cow"
+                   find.FindNext.PerformClick()
+                   find.Replace.PerformClick()
+                   find.Replace.PerformClick()
+                   find.Replace.PerformClick()
+               End Sub)
+        Assert.StartsWith("big cow dog big cow", Ui.Run(Function() main.SessionNote.Text))
         Ui.Run(Sub()
                    find.FindBox.Text = "zebra"
                    find.FindNext.PerformClick()
-                   find.Close()
                End Sub)
         Assert.Contains("The text zebra was not found on this page.", Ui.TakeMessages())
+        ' A search of the whole book whose pages are all empty ends after one pass.
+        Ui.Run(Sub()
+                   For page As Short = 1 To 2
+                       DataMngmnt.CurrRecordDisplayed = page
+                       main.DisplayRecord(page)
+                       main.SessionNote.Text = ""
+                       main.CommitNote()
+                   Next
+                   find.EntireLabBook.Checked = True
+                   find.FindNext.PerformClick()
+                   find.Close()
+               End Sub)
     End Sub
 End Class

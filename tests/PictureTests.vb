@@ -57,17 +57,17 @@ Public Class PictureTests
                        ' window gets it as the clipboard would have given it.
                        view.Im.Image = Red()
                        view.PicFormats.SelectedIndex = index
-                       view.PicCaption.Text = "Red ""square"" " & index
+                       view.PicCaption.Text = "Red ""square"" {" & index & "} \par"
                        view.Linkit.PerformClick()
                    End Sub)
         Next
         Dim page As DataMngmnt.RecordInfo = DataMngmnt.SessionRecords(DataMngmnt.CurrRecordDisplayed)
         Assert.Equal(2S, page.NLINKS)
         Assert.Matches("clip_ClipImage_[\d.]+\.jpg$", page.Links(1))
-        Assert.Equal("Red 'square' 0", Caption(page.Links(1)))
+        Assert.Equal("Red 'square' {0} \par", Caption(page.Links(1)))
         Assert.EndsWith(".gif", page.Links(2))
         Assert.Equal(Drawing.Imaging.ImageFormat.Gif.Guid, Image.FromFile(page.Links(2)).RawFormat.Guid)
-        Assert.Matches("Clipboard Link- .* -> Red 'square' 1", Ui.Run(Function() main.SessionNote.Text))
+        Assert.Matches("Clipboard Link- .* -> Red 'square' \{1} \\par", Ui.Run(Function() main.SessionNote.Text))
     End Sub
 
     <Fact>

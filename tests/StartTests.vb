@@ -39,4 +39,20 @@ Public Class SecondStartTests
         Ui.TakeMessages()
         Assert.True(messages = "", messages)
     End Sub
+
+    <Fact>
+    Public Sub AMissingConfigFileIsRestoredFromTheArchiveInTheProfile()
+        Ui.Main()
+        Dim config As String = IO.Path.Combine(Ui.Profile, "LBConfig.txt")
+        IO.File.Delete(config)
+        Assert.True(IO.File.Exists(IO.Path.Combine(Ui.Profile, "AllDocs.zip")))
+        Ui.TakeMessages()
+        Ui.Run(Sub()
+                   Dim again As New RecordingSession()
+                   again.Show()
+                   again.Dispose()
+               End Sub)
+        Assert.True(IO.File.Exists(config))
+        Assert.DoesNotContain("User Profile ERROR", Ui.TakeMessages())
+    End Sub
 End Class

@@ -9,6 +9,8 @@ Module Ui
     Public ReadOnly Messages As New List(Of String)
     ''' <summary>The file names that the next file dialogs are answered with; with none left a file dialog is cancelled.</summary>
     Public ReadOnly FileAnswers As New Queue(Of String)
+    ''' <summary>The buttons (Yes, No...) that the next message boxes are answered with; with none left the default button.</summary>
+    Public ReadOnly MessageAnswers As New Queue(Of DialogResult)
     ''' <summary>What the user does in the next modal windows of the program, one action a window.</summary>
     Public ReadOnly DialogActions As New Queue(Of Action(Of Form))
     ''' <summary>A new profile folder, as deep as the program's own (~/.local/share/LabBook).</summary>
@@ -116,8 +118,16 @@ Module Ui
             SyncLock Messages
                 Messages.Add(f.Text & ": " & text)
             End SyncLock
+            Dim wanted As DialogResult = If(MessageAnswers.Count = 0, DialogResult.None, MessageAnswers.Dequeue())
+            Dim button As Button = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) wanted <> DialogResult.None AndAlso b.Text.Replace("&", "") = wanted.ToString())
             Return Sub()
-                       If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.Close()
+                       If button IsNot Nothing Then
+                           button.PerformClick()
+                       ElseIf f.AcceptButton IsNot Nothing Then
+                           f.AcceptButton.PerformClick()
+                       Else
+                           f.Close()
+                       End If
                    End Sub
         ElseIf f.GetType().Name = "DialogForm" AndAlso f.Visible Then
             ' A file dialog fills its folder view in the background: it is answered once it has

@@ -1,12 +1,12 @@
 Option Strict Off
 Option Explicit On
-Imports MNetComClient3
+Imports MNetCom
 Imports DirectX.Capture
 Imports System.IO
 Imports System.Threading.Thread
 Imports System.Globalization
 Imports System.Drawing.Printing
-Imports LabBook.ValueHoldingIniFile
+Imports Microsoft.VisualBasic.ControlChars
 
 Partial Friend Class RecordingSession
     Inherits System.Windows.Forms.Form

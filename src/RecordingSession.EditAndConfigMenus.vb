@@ -1,4 +1,4 @@
-Imports MNetComClient3
+Imports MNetCom
 Imports System.IO
 Partial Friend Class RecordingSession
     Inherits System.Windows.Forms.Form

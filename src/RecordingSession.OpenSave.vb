@@ -1,6 +1,6 @@
 Option Strict Off
 Option Explicit On
-Imports MNetComClient3
+Imports MNetCom
 Imports System.Threading
 Imports System.IO
 

@@ -65,7 +65,6 @@ Friend Class CheetahCommandCenter
     ''' </summary>
     Private Sub CSCWavefrmUpdate(ByRef Data() As Short, ByRef Info As String, ByRef Params() As Integer)
         Dim CSCidx As Integer
-        Dim Chan As Integer
         Dim DCoffset As Double
         Dim LS, MS As Double
         Dim Thr As Double
@@ -145,7 +144,7 @@ Friend Class CheetahCommandCenter
     ''' channels, drawn side by side as 128 points across the width.
     ''' </summary>
     Private Sub TTWavefrmUpdate(ByRef Data(,) As Short, ByRef Info As String, ByRef Params() As Integer)
-        Dim i, j As Integer
+        Dim i As Integer
         Dim ich As Integer
         Dim LS, MS As Double
         Dim ValToPlot(128) As Double

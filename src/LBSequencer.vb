@@ -251,7 +251,6 @@ Public Class LBSequencer
 
 
         Dim dres As DialogResult
-        Dim CurLine As String
         Dim Fields() As String
         Dim line_str As String
         Dim skip_fields As Integer

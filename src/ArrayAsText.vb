@@ -278,7 +278,7 @@ Module ArrayAsText
         ' Events are counted up to the first index whose Direct is Nothing, so a gap hides later
         ' events, and arrData must reach index 500. For example, Direct set for 1 to 3 gives 3,
         ' and an empty entry 1 gives 0.
-        Do Until IsNothing(arrData(TTNum, i).Direct) Or i = 500
+        Do Until IsNothing(arrData(TTNum, i).Direct) Or i = MAX_NBEVENTS
             i += 1
         Loop
         If IsNothing(arrData(TTNum, i).Direct) Then Return i - 1 Else Return i

@@ -40,8 +40,8 @@ Public Class Audio
             ' Bytes per second = 44100 samples x 2 channels x 2 bytes = 176400, and alignment = 2
             ' channels x 2 bytes = 4. Change these together with the rate, channels and bit depth.
             ByteSec = 176400
-            Command = "set Capture bitspersample " & 2 * 8 & " channels " & CStr(2)
-            Command = Command & " alignment " & CStr(Alignment) & " samplespersec " & CStr(44100) & " bytespersec " & CStr(ByteSec)
+            Command = "set Capture bitspersample " & Audio_BITS & " channels " & CStr(Audio_CHANNELS)
+            Command = Command & " alignment " & CStr(Alignment) & " samplespersec " & CStr(Audio_SAMPLERATE) & " bytespersec " & CStr(ByteSec)
             Command = Command & " format tag pcm wait"
             ErrCode = mciSendString(Command, Nothing, 0, 0)
         End If

@@ -104,7 +104,7 @@ Public Class BBoxInteractionWindow
                                 BtnLabel = CommandLine(3)
                                 ' Only buttons 1 to 4 are accepted, because they map to array
                                 ' slots 0 to 3.
-                                If BtnNum >= 1 And BtnNum <= 4 Then
+                                If BtnNum >= 1 And BtnNum <= NBBOXBUTTONS Then
                                     BBoxBtnEvents(BtnNum - 1).Text = BtnDescript
                                     BBoxBtn(BtnNum - 1).Text = BtnLabel
                                 Else

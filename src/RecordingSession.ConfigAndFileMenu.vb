@@ -398,7 +398,7 @@ End_ReadConfigFile:
 
             Dim i As Integer
             ' The link lists of records 0 through 301 are reset.
-            For i = 0 To 301
+            For i = 0 To MAXNBRECORDS
                 SessionRecords(i).InitializeLinks()
             Next
             ' Save As runs before the change flags are cleared, so the new book starts as

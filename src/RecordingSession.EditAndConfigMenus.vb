@@ -159,7 +159,7 @@ Partial Friend Class RecordingSession
             SessionRecords(Insertpoint).NLINKS = 0
         Else
 
-            MsgBox("Cannot Insert. Too many pages in the labBook. Maximum allowed is " & 301, ErrorMsgBoxStyle)
+            MsgBox("Cannot Insert. Too many pages in the labBook. Maximum allowed is " & MAXNBRECORDS, ErrorMsgBoxStyle)
         End If
     End Sub
     Private Sub FindReplace_Click(sender As Object, e As EventArgs) Handles FindReplaceMenuItem.Click

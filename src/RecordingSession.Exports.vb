@@ -218,7 +218,7 @@ Err:
             tmp = tmp & "     Sounds: "
             ' Sound slots 1 to 20 are listed, and "Unassigned" marks an empty slot. The list keeps
             ' a trailing ", ".
-            For K = 1 To 20
+            For K = 1 To NUSERSOUNDS
                 If Sounds(K).Name <> "Unassigned" Then tmp = tmp & Sounds(K).Name & ", "
             Next K
             tmp = tmp & Environment.NewLine

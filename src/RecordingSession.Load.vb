@@ -19,7 +19,7 @@ Partial Friend Class RecordingSession
 		ClearRecord()
 
 		'----- Define an empty record for notebook -----
-		For I = 0 To 301
+		For I = 0 To MAXNBRECORDS
 			' Both SessionRecords and PageEdited must have an upper bound of at least 301, because
 			' this loop touches indices 0 through 301 (302 entries).
 			SessionRecords(I).InitializeLinks()
@@ -214,7 +214,7 @@ Partial Friend Class RecordingSession
 		TmplList0.Lastmnu = NoTemplateToolStripMenuItem
 
 		' Only indices 1 to 5 are reset, and element 0 is left untouched.
-		For I = 1 To 5
+		For I = 1 To NBCOUNTERS
 			CounterVal(I) = 0
 			CounterString(I) = ""
 		Next

@@ -217,7 +217,7 @@ Read_Data:
                             SessionRecords(i).NLINKS = NLinks
                             ' Links are read only for counts from 1 to 151, the same per-page
                             ' limit that ToolsLinkClipBoard_Click enforces.
-                            If (NLinks > 0 And NLinks <= 151) Then
+                            If (NLinks > 0 And NLinks <= MAXNBLINKS) Then
                                 For lk = 1 To NLinks
                                     Input(fnum, Txt_Tit_Lnk)
                                     Input(fnum, Txt_Cap_Lnk)
@@ -531,12 +531,12 @@ Problem_Changing_SConfig:
 
             nL = SessionRecords(CurrRecordDisplayed).NLINKS
             ' Each page holds at most 151 links, matching the limit used when a notebook is read.
-            If (nL < 151) Then
+            If (nL < MAXNBLINKS) Then
                 PictureView.Show()
                 PictureView.Im.Image = My.Computer.Clipboard.GetImage
                 PictureView.PicCaption.Text = ""
             Else
-                MsgBox("Exceeding number of allowed links (" & 151 & ") in this page. Turn the page!...", DataMngmnt.WarningMsgBoxStyle)
+                MsgBox("Exceeding number of allowed links (" & MAXNBLINKS & ") in this page. Turn the page!...", DataMngmnt.WarningMsgBoxStyle)
             End If
         Else
             MsgBox("The clipboard does not contain an image (ignoring...)", DataMngmnt.WarningMsgBoxStyle)

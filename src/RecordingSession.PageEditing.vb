@@ -145,7 +145,7 @@ Partial Friend Class RecordingSession
 		
 		' Links are stored one-based at CurrLinks + 1, so the highest index written is 151.
 		Select Case CurrLinks
-			Case Is < 151
+			Case Is < MAXNBLINKS
 				OpenFileDialog.Filter = "All Files (*.*)|*.*"
 				OpenFileDialog.FileName = ""
 				Result = OpenFileDialog.ShowDialog()
@@ -334,7 +334,7 @@ ErrorHandler:
 		Dim KeyPressed As Short
 		' Every one of the 12 buttons whose key matches fires, not only the first. KeyPressed - 1
 		' turns it back into a control index.
-		For KeyPressed = 1 To 12
+		For KeyPressed = 1 To NUSERBUTTONS
 			If LCase(Chr(KeyCode)) = LCase(UserBtn(KeyPressed).Key) Then
 				Do_UserButton(KeyPressed - 1)
 			End If
@@ -358,7 +358,7 @@ ErrorHandler:
 	Public Sub PlaySound(ByVal snd As Integer)
 		Dim nFreq As Integer
 		Dim sFilePat As String = ""
-		If (snd > 0) And (snd <= 20) Then
+		If (snd > 0) And (snd <= NUSERSOUNDS) Then
 			Select Case Sounds(snd).Type
 				Case 1 'Beep
 					Console.Beep(Sounds(snd).Frequency, Sounds(snd).Duration)

@@ -126,7 +126,7 @@ Public Class TimerInput
                 If action = "Trigger with User Button" Then
                     If Timer(TimerIndex).BtnTrigger = -1 Then
                         ItemPick = New ItemPicker
-                        For i = 1 To 12
+                        For i = 1 To NUSERBUTTONS
                             ItemPick.ItemList.Items.Add(UserBtn(i).EventString)
                         Next
                         Dresult = ItemPick.ShowDialog(Me)
@@ -150,7 +150,7 @@ Public Class TimerInput
                 If action = "Play Sound" Then
                     If Timer(TimerIndex).PlaySound = -1 Then
                         ItemPick = New ItemPicker
-                        For i = 1 To 20
+                        For i = 1 To NUSERSOUNDS
                             ItemPick.ItemList.Items.Add(Sounds(i).Name)
                         Next
                         Dresult = ItemPick.ShowDialog(Me)

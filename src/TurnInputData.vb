@@ -34,7 +34,7 @@ Friend Class TurnInputData
         w = ((frTabs.Size.Width - 10) / nx)
         h = 30
 
-        If TotTetrodes <= 24 Then
+        If TotTetrodes <= MAXTOTTETRODES Then
             'initializes the TT tabs to TT buttons and creating labels
             For i As Integer = 0 To TotTetrodes - 1
                 x = 5 + (i Mod nx) * w
@@ -312,25 +312,25 @@ ErrorHandler:
             ' This can make sense only for a new file for which we need to use the defaults
             ' else the defaults are not required
             Call Null_Data()
-            TmpStr = InputBox("How many electrodes will you be moving?", "Number of electrodes (default: 14)", 14)
+            TmpStr = InputBox("How many electrodes will you be moving?", "Number of electrodes (default: 14)", DEFAULTNBTTrodes)
             If TmpStr <> "" Then
                 TotTetrodes = TmpStr
             Else
-                TotTetrodes = 14
+                TotTetrodes = DEFAULTNBTTrodes
             End If
 
-            TmpStr = InputBox("How many microns per turn?", "Microns per turn (default: 317)", 317)
+            TmpStr = InputBox("How many microns per turn?", "Microns per turn (default: 317)", DEFAULTDIST_PER_TURN)
             If TmpStr <> "" Then
                 DPerTurn = TmpStr
             Else
-                DPerTurn = 317
+                DPerTurn = DEFAULTDIST_PER_TURN
             End If
 
             TmpStr = InputBox("Which way is down (CW=1, CCW=-1)?", "Down-Turning Direction (default: Down=CW)", 1)
             If TmpStr <> "" Then
                 DownDir = Math.Sign(CShort(TmpStr))
             Else
-                DownDir = 1
+                DownDir = DEFAULTDOWNDIR
             End If
 
             ' The data is already cleared, so a cancelled save must not leave the previous file
@@ -376,14 +376,14 @@ ErrorHandler:
                 MsgBox("Warning: Old format. Your file needs to be converted manually")
                 ElecTurningFileName = ""
                 Status = 0
-                TotTetrodes = 14
+                TotTetrodes = DEFAULTNBTTrodes
 
             ElseIf InStr(TmpStr, Title2) > 0 Then
                 ' second format: Full history 
                 MsgBox("Warning: Old format. Your file is being converted. A new file is created (to be renamed)...")
                 Status = 1
                 ElecTurningFileName = FileString & "_to_be_renamed"
-                TotTetrodes = 14
+                TotTetrodes = DEFAULTNBTTrodes
             ElseIf InStr(TmpStr, strTitles) > 0 Then
                 ElecTurningFileName = FileString & "_to_be_renamed"
                 Status = 2
@@ -397,7 +397,7 @@ ErrorHandler:
                     TotTetrodes = Val(TmpStr.Substring(0, n))
                     TmpStr = TmpStr.Substring(n + 1)
                 Else
-                    TotTetrodes = 24
+                    TotTetrodes = MAXTOTTETRODES
                 End If
 
                 n = TmpStr.IndexOf(",")
@@ -406,8 +406,8 @@ ErrorHandler:
                     DownDir = Math.Sign(Val(TmpStr.Substring(0, n)))
                     TmpStr = TmpStr.Substring(n + 1)
                 Else
-                    DPerTurn = 317
-                    DownDir = 1
+                    DPerTurn = DEFAULTDIST_PER_TURN
+                    DownDir = DEFAULTDOWNDIR
                 End If
 
                 ElecTurningFileName = FileString
@@ -429,7 +429,7 @@ ErrorHandler:
                     TotTetrodes = Val(TmpStr.Substring(0, n))
                     TmpStr = TmpStr.Substring(n + 1)
                 Else
-                    TotTetrodes = 24
+                    TotTetrodes = MAXTOTTETRODES
                 End If
 
                 n = TmpStr.IndexOf(",")
@@ -438,8 +438,8 @@ ErrorHandler:
                     DownDir = Math.Sign(Val(TmpStr.Substring(0, n)))
                     TmpStr = TmpStr.Substring(n + 1)
                 Else
-                    DPerTurn = 317
-                    DownDir = 1
+                    DPerTurn = DEFAULTDIST_PER_TURN
+                    DownDir = DEFAULTDOWNDIR
                 End If
 
                 For j = 1 To TotTetrodes
@@ -459,7 +459,7 @@ ErrorHandler:
         End If
         '=============================================
         ' Read the rest of the file
-        If TotTetrodes <= 24 Then
+        If TotTetrodes <= MAXTOTTETRODES Then
             ReDim Preserve TTBtn(TotTetrodes)
 
             For j = 0 To (TotTetrodes - 1)
@@ -496,15 +496,15 @@ ErrorHandler:
                 NbRecords = NbRecords + 1
             Loop Until EOF(fnum)
         Else ' total of tetrodes is greater than 24
-            MsgBox("This version of LabBook is configured for " & 24 & " electrodes only. The file has " & TotTetrodes & " electrodes")
+            MsgBox("This version of LabBook is configured for " & MAXTOTTETRODES & " electrodes only. The file has " & TotTetrodes & " electrodes")
             FileClose(fnum)
             Exit Sub
         End If
         If Status = 2 Then
             MsgBox("Old format... will be converted. You will need to rename the file")
-            TotTetrodes = 14
-            DPerTurn = 317
-            DownDir = 1
+            TotTetrodes = DEFAULTNBTTrodes
+            DPerTurn = DEFAULTDIST_PER_TURN
+            DownDir = DEFAULTDOWNDIR
             Call Convert1()
             FileString = FileString & "_to_be_renamed" ' the converted data never overwrites the old file
         End If

@@ -43,10 +43,10 @@ Public Class CheetahInteractionWindow
     Private Sub ReadIniFile(ByVal Filename As String)
         'Reads and processes the CheetahInteraction.Ini file
         On Error GoTo L4
-        Dim Dummy As String
+        Dim Unrecognized As String
         Dim inValue As String
         If My.Computer.FileSystem.FileExists(Filename) Then
-            Dummy = String.Empty
+            Unrecognized = String.Empty
             Using MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(Filename)
                 MyReader.TextFieldType = FileIO.FieldType.Delimited
                 MyReader.SetDelimiters(",") 'Required because we read by fields
@@ -77,12 +77,12 @@ Public Class CheetahInteractionWindow
                                 ' minutes, e.g. 10 min gives 600,000 ms.
                                 CheetahCheckTimer.Interval = AutoTestCheetahConnectionTime * 60 * 1000
                             Case Else
-                                Dummy = Dummy + "  -  " + currentRow(0)
+                                Unrecognized = Unrecognized + "  -  " + currentRow(0)
                         End Select
                     End While
                     ' Unknown directives are collected and reported once, and reading carries on.
-                    If Dummy <> String.Empty Then
-                        MsgBox("CheetahInteraction: The following Ini file directive(s) were not recognized: " + Dummy, WarningMsgBoxStyle)
+                    If Unrecognized <> String.Empty Then
+                        MsgBox("CheetahInteraction: The following Ini file directive(s) were not recognized: " + Unrecognized, WarningMsgBoxStyle)
                     End If
                 Else
                     MsgBox("Incorrect version of the Cheetah Ini file: Ignored", WarningMsgBoxStyle)

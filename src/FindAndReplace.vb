@@ -26,8 +26,6 @@ Public Class FindAndReplace
 
         Dim ret As Integer
         Dim Nb As Integer
-        Dim Dummy As Boolean
-        Dummy = True
 
         On Error GoTo Err
 

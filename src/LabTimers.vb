@@ -47,7 +47,7 @@ Friend Class LabTimers
     End Sub
 
     Private Sub LabTimer_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles LabTimer.Tick
-        Dim Timer_Renamed As Double
+        Dim TimerValue As Double
         Dim strAction As String
         Dim strTimer As String = ""
         Dim Index As Short = LabTimer.GetIndex(eventSender)
@@ -57,15 +57,15 @@ Friend Class LabTimers
         If Not DataMngmnt.Timer(Index).CountDown Then
             ' All values are fractions of a day. The reading is the time since Start plus the
             ' Total saved at the last pause.
-            Timer_Renamed = TimeOfDay.ToOADate - DataMngmnt.Timer(Index).Start.ToOADate + DataMngmnt.Timer(Index).Total.ToOADate 'use OADate to calculate the value of time which is stored as double
+            TimerValue = TimeOfDay.ToOADate - DataMngmnt.Timer(Index).Start.ToOADate + DataMngmnt.Timer(Index).Total.ToOADate 'use OADate to calculate the value of time which is stored as double
         Else
             ' In countdown mode Start holds the end time (now plus the set value), so remaining
             ' time is Start minus now, plus any Total kept from a pause.
-            Timer_Renamed = DataMngmnt.Timer(Index).Start.ToOADate - TimeOfDay.ToOADate + DataMngmnt.Timer(Index).Total.ToOADate
+            TimerValue = DataMngmnt.Timer(Index).Start.ToOADate - TimeOfDay.ToOADate + DataMngmnt.Timer(Index).Total.ToOADate
             ' Reaching zero runs the end actions once. Repeat reloads Start with RepeatVal and
             ' keeps ticking; otherwise the timer stops and its display resets.
-            If Timer_Renamed <= 0 Then
-                Timer_Renamed = 0
+            If TimerValue <= 0 Then
+                TimerValue = 0
                 strAction = TimerAction(Index).Text
                 ' The time is read once, so the log line, the pop-up and the sent events all carry
                 ' the same timestamp.
@@ -155,7 +155,7 @@ Friend Class LabTimers
                     ' CountDown and the action text that the non-repeat branch has just cleared.
                     If obj = "Trigger with User Button" Then
                         DataMngmnt.Timer(Index).Start = TimeOfDay.Add(DataMngmnt.UserBtn(DataMngmnt.Timer(Index).BtnTrigger).TimerCntDwnValue)
-                        Timer_Renamed = DataMngmnt.Timer(Index).Start.ToOADate - TimeOfDay.ToOADate + DataMngmnt.Timer(Index).Total.ToOADate
+                        TimerValue = DataMngmnt.Timer(Index).Start.ToOADate - TimeOfDay.ToOADate + DataMngmnt.Timer(Index).Total.ToOADate
                         DataMngmnt.Timer(Index).CountDown = True
                         TimerAction(Index).Text = strAction
                     End If
@@ -186,7 +186,7 @@ Friend Class LabTimers
         End If
         ' The display shows h:m:s without zero padding, so 0.0625 day shows as "1:30:0". Hours
         ' wrap after 24.
-        LabTimerLbl(Index).Text = Hour(Date.FromOADate(Timer_Renamed)) & ":" & Minute(Date.FromOADate(Timer_Renamed)) & ":" & Second(Date.FromOADate(Timer_Renamed))
+        LabTimerLbl(Index).Text = Hour(Date.FromOADate(TimerValue)) & ":" & Minute(Date.FromOADate(TimerValue)) & ":" & Second(Date.FromOADate(TimerValue))
     End Sub
 
     Private Sub StartLabTimer_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles StartLabTimer.Click

@@ -142,7 +142,7 @@ Friend Class LinkView
 
     Private Sub DisplayLink(ByRef L As Short)
         Dim fichier As String
-        Dim libre As Short
+        Dim ImageExtPos As Short
         If L = 0 Then
             LinkIm.Image = Nothing
             Exit Sub
@@ -152,9 +152,9 @@ Friend Class LinkView
         LinkNB.Text = CStr(L)
         LinkCaption.Text = SessionRecords(CurrRecordDisplayed).LinksCaptions(L)
         ' The sum is nonzero when the name contains any of these extensions anywhere.
-        libre = InStr(LCase(LinkName.Text), ".jpg") + InStr(LCase(LinkName.Text), ".bmp") + InStr(LCase(LinkName.Text), ".gif") + InStr(LCase(LinkName.Text), ".emf")
+        ImageExtPos = InStr(LCase(LinkName.Text), ".jpg") + InStr(LCase(LinkName.Text), ".bmp") + InStr(LCase(LinkName.Text), ".gif") + InStr(LCase(LinkName.Text), ".emf")
         fichier = GetFileLocation(LinkName.Text, False)
-        If libre > 0 And fichier <> String.Empty Then
+        If ImageExtPos > 0 And fichier <> String.Empty Then
             fs = New FileStream(fichier, FileMode.Open, FileAccess.Read)
             ' An image needs its stream while it is used, so a copy is shown and the file is
             ' released.

@@ -433,7 +433,7 @@ End_ReadConfigFile:
 
     Private Sub GenerateSimpleHTMLPrintoutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleToolStripMenuItem.Click
         Dim FL As Short
-        Dim ankofile As String
+        Dim SimpleHtmlFile As String
         Dim astring As String
         Dim PageN As Short
         Dim newline As String = vbCrLf
@@ -454,11 +454,11 @@ End_ReadConfigFile:
         If (NoteBook_FileName <> "") And (InStr(NoteBook_FileName, ".txt") > 0) Then
             ' Every ".txt" in the path is replaced. For example, C:\lab\book.txt becomes
             ' C:\lab\book-simple.html. A name without ".txt" writes nothing and shows no message.
-            ankofile = Replace(NoteBook_FileName, ".txt", "-simple.html")
+            SimpleHtmlFile = Replace(NoteBook_FileName, ".txt", "-simple.html")
 
             FL = FreeFile()
 
-            FileOpen(FL, ankofile, OpenMode.Output)
+            FileOpen(FL, SimpleHtmlFile, OpenMode.Output)
 
             ' Then, we spit out the html file, starting with the header
 
@@ -531,7 +531,7 @@ End_ReadConfigFile:
 
             FileClose(FL)
 
-            MsgBox(" Simple HTML succesfully generated in " & ankofile)
+            MsgBox(" Simple HTML succesfully generated in " & SimpleHtmlFile)
 
         End If
 

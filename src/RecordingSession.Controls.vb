@@ -53,7 +53,7 @@ Partial Friend Class RecordingSession
     ''' resized with ReDim.
     ''' </summary>
     Private coltabl(0), fnttabl(0) As String
-    Private II As Integer = 1
+    Private NextDatePage As Integer = 1
 
     ''' <summary>
     ''' InitializeComponent must run before any control field is used, since until then every one of

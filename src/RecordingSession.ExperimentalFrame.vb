@@ -267,7 +267,7 @@ ConnectTripleVideoRecErr:
 #Region " Deuteron Option "
     Private Sub ConnectToDeuteronToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConnectToDeuteronToolStripMenuItem.Click
         On Error GoTo DeutError
-        Dim zzz As Integer
+        Dim DeutResult As Integer
         '
         ' Connects to the Deuteron (if not Connected), otherwise disconnects
         '
@@ -275,10 +275,10 @@ ConnectTripleVideoRecErr:
             ' The same menu item toggles: it connects when DeuteronOn is off and disconnects when
             ' it is on.
             If Not DeuteronOn Then
-                zzz = DeutConnect()
+                DeutResult = DeutConnect()
                 ' DeutConnect returns 0 on success. Any other value leaves all state unchanged
                 ' because of the Exit Sub below.
-                If zzz = 0 Then
+                If DeutResult = 0 Then
                     DeuteronOn = True
                     TimeStampLbl.Visible = True
                     ExternalTimer.Enabled = True
@@ -289,7 +289,7 @@ ConnectTripleVideoRecErr:
                     DeutExec(402)
                     ' The result of the comment send is not checked, so a failed comment does not
                     ' undo the connection.
-                    zzz = DeutSendComment("--> Connected to LabBook <--")
+                    DeutResult = DeutSendComment("--> Connected to LabBook <--")
                 Else
                     MsgBox("Could not connect: Make sure the logger software and hardware are BOTH running", WarningMsgBoxStyle)
                     Exit Sub
@@ -308,7 +308,7 @@ ConnectTripleVideoRecErr:
                 ConnectToDeuteronToolStripMenuItem.Image = My.Resources.Disconnected
                 ' The comment is sent after the local state is cleared. If it raises, the handler
                 ' runs and the form stays disconnected.
-                zzz = DeutSendComment("--> DisConnected from LabBook <--")
+                DeutResult = DeutSendComment("--> DisConnected from LabBook <--")
             End If
         Else
             MsgBox(" ... Already connected to Cheetah ...", WarningMsgBoxStyle)
@@ -324,16 +324,16 @@ DeutError:
     ''' </summary>
     Private Sub GetStatusToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetStatusToolStripMenuItem.Click
         If DeuteronOn Then
-            Dim zzz As Integer
+            Dim DeutResult As Integer
             Dim txt, myStr As String
-            zzz = DeutExec(405)
+            DeutResult = DeutExec(405)
             '
             ' reads from LoggerProText the current Status (Recording / Paused)
             '
-            zzz = DeutGetString(201, DeutStr)
+            DeutResult = DeutGetString(201, DeutStr)
             ' Only a 0 return means DeutStr was filled. ASCII decoding turns any byte above 127
             ' into "?".
-            If zzz = 0 Then
+            If DeutResult = 0 Then
                 txt = System.Text.Encoding.ASCII.GetString(DeutStr)
             Else
                 txt = "Error Communicating with Deuteron"

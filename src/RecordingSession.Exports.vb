@@ -34,7 +34,7 @@ Partial Class RecordingSession
         ' The target name comes from replacing ".txt", e.g. C:\lab\run.txt becomes
         ' C:\lab\run-full.html. A name without ".txt" does nothing and shows no message.
         If NoteBook_FileName <> "" And InStr(NoteBook_FileName, ".txt") > 0 Then
-            sourcertf = Generate_RTF3() 'This will create the RTF file for all pages. One page at a time.
+            sourcertf = Generate_RTF() 'This will create the RTF file for all pages. One page at a time.
 
             outstr = sRTF_To_HTML(sourcertf)
 
@@ -186,14 +186,14 @@ Err:
     Private Sub LabBookProperties_Click(ByVal sender As Object, ByVal e As EventArgs) Handles LabBookPropertiesToolStripMenuItem.Click 'Values come from Global Data and Configuration Screen 
 
         Dim tmp As String, dias As String
-        Dim tmips As Int32, K As Int32, tmpfile As FileInfo, tmpdat As Date
+        Dim NbTotalLinks As Int32, K As Int32, tmpfile As FileInfo, tmpdat As Date
         On Error GoTo Err
 
         tmp = ""
         If NoteBook_FileName <> "" Then
-            tmips = 0
+            NbTotalLinks = 0
             For K = 1 To NBRecords
-                tmips = tmips + SessionRecords(K).NLINKS
+                NbTotalLinks = NbTotalLinks + SessionRecords(K).NLINKS
             Next
             tmpfile = My.Computer.FileSystem.GetFileInfo(NoteBook_FileName)
             tmpdat = tmpfile.LastWriteTime
@@ -211,7 +211,7 @@ Err:
             tmp = tmp & "Size:  " & FormatBytes(tmpfile.Length) & Environment.NewLine
             tmp = tmp & Environment.NewLine
             tmp = tmp & "Number of Pages:  " & NBRecords & Environment.NewLine
-            tmp = tmp & "Total Number of Links:  " & tmips & Environment.NewLine
+            tmp = tmp & "Total Number of Links:  " & NbTotalLinks & Environment.NewLine
             tmp = tmp & "Page Template File:  " & CurrentPageTemplateFile & Environment.NewLine
             tmp = tmp & "Button Configuration File:  " & ButtonConfig_FileName & Environment.NewLine
             tmp = tmp & "Sound Configuration File:  " & SoundConfig_FileName & Environment.NewLine
@@ -292,11 +292,11 @@ Err:
         Dim PageZipped As StringCollection = New StringCollection() 'A string collection to hold the Page number where link files were already zipped. Corresponding to fac. file name in ErrLinks
         Dim ZipPath As String, outstr As String
         Dim dirnum As Int32, K As Int32
-        Dim php As String
+        Dim PackTime As String
         Dim OutPack As Package = Nothing
         ' DateAndTime.Timer is the number of seconds since midnight. It makes the archive name
         ' differ between packs made at different times, e.g. run.txt becomes run_45296.52.zip.
-        php = DateAndTime.Timer
+        PackTime = DateAndTime.Timer
         On Error GoTo Err
         If NoteBook_FileName <> "" And InStr(NoteBook_FileName, ".txt") > 0 Then
             ProgressBar.Visible = True
@@ -308,7 +308,7 @@ Err:
             ProgressBar.Maximum = NumLinks + 1
             ProgressBar.Minimum = 1
             ProgressBar.Value = 1
-            ZipPath = Replace(NoteBook_FileName, ".txt", "_" & php & ".zip")
+            ZipPath = Replace(NoteBook_FileName, ".txt", "_" & PackTime & ".zip")
             ' OpenOrCreate reuses an archive that already has this name. System.IO.Packaging also
             ' writes its own [Content_Types].xml entry into the zip.
             OutPack = Package.Open(ZipPath, FileMode.OpenOrCreate, FileAccess.ReadWrite)

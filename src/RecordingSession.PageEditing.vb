@@ -442,21 +442,21 @@ ErrorHandler:
 		
 		If NBRecords > 0 Then
 			
-			' II is kept between date selections, so choosing the same date again moves on to the
+			' NextDatePage is kept between date selections, so choosing the same date again moves on to the
 			' next record created that day. After a search finds no more matches, it restarts from
 			' record 1.
-			Do While II <= NBRecords
-				If Calendar.SelectionStart.Date = SessionRecords(II).CreatedDate.Date Then
+			Do While NextDatePage <= NBRecords
+				If Calendar.SelectionStart.Date = SessionRecords(NextDatePage).CreatedDate.Date Then
 					CommitNote()
-					CurrRecordDisplayed = CShort(II)
-					DisplayRecord(II)
-					II = II + 1
+					CurrRecordDisplayed = CShort(NextDatePage)
+					DisplayRecord(NextDatePage)
+					NextDatePage = NextDatePage + 1
 					Exit Sub
 				End If
-				II = II + 1
+				NextDatePage = NextDatePage + 1
 			Loop 
 			
-			II = 1
+			NextDatePage = 1
 		End If
 	End Sub
 	

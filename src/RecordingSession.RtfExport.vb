@@ -129,7 +129,7 @@ NextColor:
 
     ' ------------ Notes ------------------------------------------------------------------
 
-    Private Function Generate_RTF3() As String
+    Private Function Generate_RTF() As String
 
         Dim RTFsbFooter As String
         Dim RTFsb As String

@@ -505,7 +505,7 @@ ErrorHandler:
             TotTetrodes = DEFAULTNBTTrodes
             DPerTurn = DEFAULTDIST_PER_TURN
             DownDir = DEFAULTDOWNDIR
-            Call Convert1()
+            Call ConvertOldFormat()
             FileString = FileString & "_to_be_renamed" ' the converted data never overwrites the old file
         End If
 
@@ -524,7 +524,7 @@ ErrorHandler:
 
     End Sub
 
-    Sub Convert1()
+    Sub ConvertOldFormat()
         Dim i, j, LKEN As Short
         Dim MyDepth, LastTurn As Double 'to calculate the last turns based on the depths 
         ' Update the previous format=> convert it so the last turn is the difference between

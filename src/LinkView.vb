@@ -96,7 +96,7 @@ Friend Class LinkView
             Else
                 LinkIm.Image = Nothing
                 LinkName.Text = ""
-                LinkNB.Text = CStr(0)
+                LinkNB.Text = "0"
             End If
         End If
     End Sub
@@ -158,7 +158,7 @@ Friend Class LinkView
             fs = New FileStream(fichier, FileMode.Open, FileAccess.Read)
             ' An image needs its stream while it is used, so a copy is shown and the file is
             ' released.
-            Using img As Image = Image.FromStream(DirectCast(fs, Stream))
+            Using img As Image = Image.FromStream(fs)
                 LinkIm.Image = New Bitmap(img)
             End Using
             fs.Close()

@@ -12,7 +12,7 @@ Partial Friend Class RecordingSession
 		RecNB.Text = CStr(CurrRecordDisplayed)
 		CrDateLabel.Text = ""
 		MoDateLabel.Text = ""
-		NbLinksLbl.Text = CStr(0) 'set links to none
+		NbLinksLbl.Text = "0" 'set links to none
 		TiTleBox.Text = ""
 		
 		SessionNote.SelectionFont = New Font(DefaultFontName, DefaultFontSize, FontStyle.Regular)

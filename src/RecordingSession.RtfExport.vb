@@ -102,7 +102,7 @@ JumpAhead:
         posClose = s.IndexOf("}", posColTable)
         ColTable = s.Substring(posColTable, posClose - posColTable)
         s = s.Remove(posColTable, posClose - posColTable)
-        Dim colors() As String = ColTable.Split(CType(";", Char))
+        Dim colors() As String = ColTable.Split(";"c)
         Dim c As Integer                            ' \colortbl consists of all the color that are used in the document.
         Dim i As Integer
         ' Splitting on ";" puts "\colortbl " in colors(0) and an empty string after the last ";",

@@ -442,8 +442,8 @@ ErrorHandler:
 		
 		If NBRecords > 0 Then
 			
-			' NextDatePage is kept between date selections, so choosing the same date again moves on to the
-			' next record created that day. After a search finds no more matches, it restarts from
+			' NextDatePage is kept between date selections, so choosing the same date again moves on to
+			' the next record created that day. After a search finds no more matches, it restarts from
 			' record 1.
 			Do While NextDatePage <= NBRecords
 				If Calendar.SelectionStart.Date = SessionRecords(NextDatePage).CreatedDate.Date Then

@@ -427,12 +427,12 @@ ErrorHandler:
 			If NBRecords > 0 Then
 				Dim i As Integer
 				' Creation dates of all records are shown in bold, and the calendar opens at the
-				' current page's date.
+				' current page's date; a new page has no date yet.
 				Calendar.RemoveAllBoldedDates()
 				For i = 1 To NBRecords
 					Calendar.AddBoldedDate(SessionRecords(i).CreatedDate)
 				Next i
-				Calendar.SetDate(SessionRecords(CurrRecordDisplayed).CreatedDate)
+				If CurrRecordDisplayed <= NBRecords Then Calendar.SetDate(SessionRecords(CurrRecordDisplayed).CreatedDate)
 			End If
 			Calendar.Visible = True
 		End If

@@ -342,3 +342,32 @@ Public Class FindAndReplaceTests
                End Sub)
     End Sub
 End Class
+
+<Collection("UI")>
+Public Class CalendarTests
+    <Fact>
+    Public Sub CalOnTheNewPageShowsTheCalendarAndTodayPickedTwiceShowsPageOneThenPageTwo()
+        Dim main As RecordingSession = Ui.Main()
+        MakeNotebook(main, "calendar")
+        Ui.Run(Sub()
+                   DataMngmnt.CurrRecordDisplayed = 2
+                   main.DisplayRecord(2)
+                   main.ViewNext.PerformClick()
+                   main.SessionNote.Text = "Typed on the new page"
+                   main.Caldr.PerformClick()
+               End Sub)
+        Assert.True(Ui.Run(Function() main.Calendar.Visible))
+        Assert.Equal("3", Ui.Run(Function() main.RecNB.Text))
+        Assert.Equal("Typed on the new page", Ui.Run(Function() main.SessionNote.Text))
+        Dim pickToday As Func(Of String) = Function() Ui.Run(Function()
+                                                                 main.Calendar.SetDate(Today)
+                                                                 Ui.Raise(main.Calendar, "OnDateSelected", New DateRangeEventArgs(Today, Today))
+                                                                 Return main.TiTleBox.Text.Trim()
+                                                             End Function)
+        Assert.Equal("Title 1", pickToday())
+        Assert.Equal("Title 2", pickToday())
+        Assert.Contains("Typed on the new page", DataMngmnt.SessionRecords(3).Notes)
+        Ui.Run(Sub() main.Caldr.PerformClick())
+        Assert.False(Ui.Run(Function() main.Calendar.Visible))
+    End Sub
+End Class

@@ -153,7 +153,7 @@ Module Ui
 
     ''' <summary>Raises a control's event as the user's action does, e.g. Raise(box, "OnKeyDown", keys).</summary>
     Public Sub Raise(ByVal control As Control, ByVal handler As String, ByVal e As EventArgs)
-        GetType(Control).GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {e})
+        control.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {e})
     End Sub
 
     ''' <summary>Types the text into the next input box and accepts it.</summary>

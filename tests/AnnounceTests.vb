@@ -52,19 +52,29 @@ End Class
 
 <Collection("UI")>
 Public Class TurningSessionTests
+    ''' <summary>Answers the questions a new turning file asks: 2 electrodes, 300 microns a turn, clockwise down.</summary>
+    Private Shared Sub AnswerTurningQuestions()
+        For Each answer As String In {"2", "300", "1"}
+            Ui.AnswerInput(answer)
+        Next
+    End Sub
+
+    ''' <summary>Makes the given turning file through the main window's menu and returns its window.</summary>
+    Private Shared Function NewTurningFile(ByVal main As RecordingSession, ByVal file As String) As TurnInputData
+        AnswerTurningQuestions()
+        Ui.FileAnswers.Enqueue(file)
+        Return Ui.Run(Function()
+                          main.CreateNewTurningFileToolStripMenuItem.PerformClick()
+                          Return Global.LabBook.My.MyProject.Forms.TurnInputData
+                      End Function)
+    End Function
+
     <Fact>
     Public Sub NewTurningFileStoresEventsDrawsTheHistoryAndSavesTheSummary()
         Dim main As RecordingSession = Ui.Main()
         Dim file As String = IO.Path.Combine(Ui.Profile, "turning.txt")
         Dim summary As String = IO.Path.Combine(Ui.Profile, "summary.txt")
-        For Each answer As String In {"2", "300", "1"}
-            Ui.AnswerInput(answer)
-        Next
-        Ui.FileAnswers.Enqueue(file)
-        Dim turn As TurnInputData = Ui.Run(Function()
-                                               main.CreateNewTurningFileToolStripMenuItem.PerformClick()
-                                               Return Global.LabBook.My.MyProject.Forms.TurnInputData
-                                           End Function)
+        Dim turn As TurnInputData = NewTurningFile(main, file)
         Assert.StartsWith("TTVer1.1 , 2 , 300 , ", IO.File.ReadAllLines(file)(0))
         Ui.TakeMessages()
         Ui.Run(Sub()
@@ -122,14 +132,7 @@ Public Class TurningSessionTests
         Dim main As RecordingSession = Ui.Main()
         Dim first As String = IO.Path.Combine(Ui.Profile, "first-turning.txt")
         Dim second As String = IO.Path.Combine(Ui.Profile, "second-turning.txt")
-        For Each answer As String In {"2", "300", "1"}
-            Ui.AnswerInput(answer)
-        Next
-        Ui.FileAnswers.Enqueue(first)
-        Dim turn As TurnInputData = Ui.Run(Function()
-                                               main.CreateNewTurningFileToolStripMenuItem.PerformClick()
-                                               Return Global.LabBook.My.MyProject.Forms.TurnInputData
-                                           End Function)
+        Dim turn As TurnInputData = NewTurningFile(main, first)
         IO.File.WriteAllText(second, IO.File.ReadAllText(first).Replace(" , TT1 , TT2 , ", " , Left , Right , "))
         Ui.FileAnswers.Enqueue(second)
         Ui.Run(Sub() turn.mnuFileOpen.PerformClick())
@@ -139,9 +142,7 @@ Public Class TurningSessionTests
                End Sub)
         ' New, then cancelling its file name, leaves the open file as it was.
         Dim kept As String = IO.File.ReadAllText(second)
-        For Each answer As String In {"2", "300", "1"}
-            Ui.AnswerInput(answer)
-        Next
+        AnswerTurningQuestions()
         Ui.Run(Sub() turn.mnuFileNew.PerformClick())
         Assert.Equal(kept, IO.File.ReadAllText(second))
         ' A file of the older tab-separated format is converted into a new file, not over itself.
@@ -164,9 +165,7 @@ Public Class TurningSessionTests
     Public Sub CancelledOpenAndCreateLeaveLabBookRunning()
         Dim main As RecordingSession = Ui.Main()
         Ui.TakeMessages()
-        For Each answer As String In {"2", "300", "1"}
-            Ui.AnswerInput(answer)
-        Next
+        AnswerTurningQuestions()
         For Each item As ToolStripMenuItem In {main.StartTurningSessionToolStripMenuItem, main.CreateNewTurningFileToolStripMenuItem, main.StartTurningSessionToolStripMenuItem}
             Ui.Run(Sub() item.PerformClick())
             Assert.False(Ui.Run(Function() Global.LabBook.My.MyProject.Forms.TurnInputData.Visible))

@@ -92,7 +92,8 @@ Public Class FormTests
                    editor.SaveLoadBtn.PerformClick()
                End Sub)
         Assert.EndsWith("Mouse:", IO.File.ReadAllText(first & ".txt"))
-        Assert.Contains(" ...share/LabBook/mouse.txt", Ui.Run(Function() String.Join("|", main.PageTemplateToolStripMenuItem.DropDownItems.Cast(Of ToolStripItem).Select(Function(m) m.Text))))
+        Dim items As Func(Of String) = Function() String.Join("|", main.PageTemplateToolStripMenuItem.DropDownItems.Cast(Of ToolStripItem).Select(Function(m) m.Text))
+        Assert.Contains(" ...share/LabBook/mouse.txt", Ui.Run(items))
         Ui.FileAnswers.Enqueue(second)
         Ui.FileAnswers.Enqueue(first & ".txt")
         Dim opened As String = Ui.Run(Function()
@@ -111,7 +112,6 @@ Public Class FormTests
         ' An empty template file is reported and dropped from the menu.
         Dim empty As String = IO.Path.Combine(Ui.Profile, "empty.txt")
         IO.File.WriteAllText(empty, "")
-        Dim items As Func(Of String) = Function() String.Join("|", main.PageTemplateToolStripMenuItem.DropDownItems.Cast(Of ToolStripItem).Select(Function(m) m.Text))
         Ui.Run(Sub()
                    main.TmplList0.Add(empty)
                    main.PageTemplateToolStripMenuItem.DropDownItems.Cast(Of ToolStripItem).First(Function(m) m.Text.EndsWith("empty.txt")).PerformClick()
